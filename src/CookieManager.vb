@@ -13,8 +13,8 @@ Public Class CookieManager
     Protected enableDrop As Boolean = False
     Public Event ListPostedEvent(ByVal sender As Object, ByVal cItems As CheckedListBox.ObjectCollection)
     Public Event ScheduleCookieIndexCleanUp(ByVal fileIndexName As String)
-    Public Event UnDockRequested(ByVal sender As Object, ByVal button As System.Windows.Forms.ToolBarButton) Implements iDockable.UnDockRequested
-    Public Event closing(ByVal sender As Object, ByVal coll As CheckedListBox.ObjectCollection) Implements iDockable.closing
+    Public Event UnDockRequested(ByVal sender As Object, ByVal button As Object) Implements iDockable.UnDockRequested
+    Public Event closing(ByVal sender As Object, ByVal coll As Object) Implements iDockable.closing
     Public Event DockRequested As iDockable.DockRequestedEventHandler Implements iDockable.DockRequested
     Dim dockButton As ToolBarButton
 
@@ -58,7 +58,7 @@ Public Class CookieManager
         End If
     End Sub
 
-    Public Sub setEnableStateOfDockButton(Optional ByVal enabled As Boolean = True)
+    Public Sub setEnableStateOfDockButton(Optional ByVal enabled As Boolean = True) Implements iDockable.setEnableStateOfDockButton
         If Not IsNothing(dockButton) Then
             dockButton.Enabled = enabled
         End If

@@ -29,20 +29,20 @@ Public Class CtlShredderMain
     Dim lstTmp As List(Of String)
 
     Public Event eventHideToOccured As Ievent.eventHideToOccuredEventHandler Implements Ievent.eventHideToOccured
-    Public Event eventOccured(ByVal sender As Object, kind As String) Implements Ievent.eventOccured
-    Public Event ItemClicked(ByVal sender As Object, ByVal ht As System.Collections.Hashtable) Implements Ievent.ItemClicked
+    Public Event eventOccured(ByVal sender As Object, kind As Object) Implements Ievent.eventOccured
+    Public Event ItemClicked(ByVal sender As Object, ByVal ht As Object) Implements Ievent.ItemClicked
     Private WithEvents popupHelper As vbAccelerator.Components.Controls.PopupWindowHelper = Nothing
 
     Public Sub closeRequested() Implements IDockable.closeRequested
         RaiseEvent closing(Me, Nothing)
     End Sub
 
-    Public Event closing(ByVal sender As Object, ByVal e As System.EventArgs) Implements IDockable.closing
+    Public Event closing(ByVal sender As Object, ByVal e As Object) Implements IDockable.closing
 
 
     Public Event DockRequested(ByVal sender As Object, ByVal e As System.EventArgs) Implements IDockable.DockRequested
 
-    Public Event UnDockRequested(ByVal sender As Object, ByVal e As System.EventArgs) Implements IDockable.UnDockRequested
+    Public Event UnDockRequested(ByVal sender As Object, ByVal e As Object) Implements IDockable.UnDockRequested
 
 
     Public Function getTitle() As String Implements IDockable.getTitle
@@ -59,7 +59,7 @@ Public Class CtlShredderMain
     End Sub
 
 
-    Public Sub setBackgroundImage(ByVal img As Image) Implements IDockable.setBackgroundImage
+    Public Sub setBackgroundImage(ByVal img As Image)
         ' Nothing keeps the current background.
         If (Not IsNothing(img)) Then
             Me.TblMainPanel.BackgroundImage = img

@@ -16,6 +16,17 @@ Imports Microsoft.Win32
     Public useShreder As Boolean
     Public isNewProfile As Boolean
     Public totalClean As Int64
+
+    Public Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' Sets the name and the profile's file path (through setProfileName).
+    ''' </summary>
+    Public Sub New(ByVal name As String)
+        setProfileName(name)
+    End Sub
+
     Public Sub loadProfilePath(Optional ByVal profname As String = "Default")
 
         Try

@@ -20,19 +20,19 @@ Public Class SpaceExplorer
     Private act As Action(Of Object) = Nothing
 
 #Region "iDockable implementation"
-    Event closing(ByVal sender As Object, ByVal e As EventArgs) Implements iDockable.closing
-    Event DataDispatched(ByVal sender As Object, ByVal ResultData As Object, ByVal Msg As String) Implements iDockable.DataDispatched
-    Event DockRequested(ByVal sender As Object, ByVal DControl As System.Windows.Forms.Control, ByVal Msg As String, ByVal Title As String) Implements iDockable.DockRequested
+    Event closing(ByVal sender As Object, ByVal e As Object) Implements iDockable.closing
+    Event DataDispatched(ByVal sender As Object, ByVal ResultData As Object) Implements iDockable.DataDispatched
+    Event DockRequested(ByVal sender As Object, ByVal e As EventArgs) Implements iDockable.DockRequested
 
     Public Sub closeRequested() Implements iDockable.closeRequested
         RaiseEvent closing(Me, Nothing)
     End Sub
-    Sub CallThisAction(ByVal a As Action(Of Object)) Implements iDockable.CallThisAction
+    Sub CallThisAction(ByVal a As Action(Of Object))
         If Not IsNothing(a) Then
             act = a
         End If
     End Sub
-    Public Property TopN() As Short Implements iDockable.TopN
+    Public Property TopN() As Short
         Get
             Return tpN
         End Get
@@ -44,7 +44,7 @@ Public Class SpaceExplorer
         End Set
     End Property
 
-    Sub setAppKey(ByVal aKey As String) Implements iDockable.setAppKey
+    Sub setAppKey(ByVal aKey As String)
         If Not IsNothing(aKey) Or aKey <> "" Then
             AppKey = aKey
         End If
@@ -99,7 +99,7 @@ Public Class SpaceExplorer
 
     End Sub
 
-    Event UnDockRequested(ByVal sender As Object, ByVal aTitle As String) Implements iDockable.UnDockRequested
+    Event UnDockRequested(ByVal sender As Object, ByVal aTitle As Object) Implements iDockable.UnDockRequested
 
 
 #End Region

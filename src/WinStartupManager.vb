@@ -592,20 +592,20 @@ Partial Public Class WinStartupManager
         RaiseEvent closing(Me, Nothing)
     End Sub
 
-    Public Event closing(ByVal sender As Object, ByVal e As System.EventArgs) Implements iDockable.closing
+    Public Event closing(ByVal sender As Object, ByVal e As Object) Implements iDockable.closing
     Public Event DockRequested(ByVal sender As Object, ByVal e As System.EventArgs) Implements iDockable.DockRequested
 
     Public Function getTitle() As String Implements iDockable.getTitle
         Return "Windows Startup Manager"
     End Function
 
-    Public Event UnDockRequested(ByVal sender As Object, ByVal e As System.EventArgs) Implements iDockable.UnDockRequested
+    Public Event UnDockRequested(ByVal sender As Object, ByVal e As Object) Implements iDockable.UnDockRequested
 
     Public Sub setEnableStateOfDockButton(Optional ByVal enabled As Boolean = True) Implements iDockable.setEnableStateOfDockButton
 
     End Sub
 
-    Public Event DataDispatched(ByVal listName As String, ByVal anArray As System.Collections.Generic.List(Of String), ByVal source As Object) Implements iDockable.DataDispatched
+    Public Event DataDispatched(ByVal sender As Object, ByVal e As Object) Implements iDockable.DataDispatched
 
 
 End Class

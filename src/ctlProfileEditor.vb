@@ -27,7 +27,7 @@ Public Class ctlProfileEditor
     ''' Closing passes Nothing as its parameter, while Apply passes "Apply", so listeners can tell
     ''' the two apart.
     ''' </summary>
-    Public Sub closeRequested()
+    Public Sub closeRequested() Implements iDockable.closeRequested
         RaiseEvent closing(Me, Nothing)
         RaiseEvent eventOccured(Me, "closing")
         RaiseEvent eventHideToOccured(Me, "closing")
@@ -48,7 +48,7 @@ Public Class ctlProfileEditor
     Public Event eventHideToOccured(ByVal sender As Object, ByVal param As Object) Implements Ievent.eventHideToOccured
 
     Public Event eventOccured(ByVal sender As Object, ByVal param As Object) Implements Ievent.eventOccured
-    Public Event ItemClicked(ByVal sender As Object, ByVal param As Object, ByVal cmd As String) Implements Ievent.ItemClicked
+    Public Event ItemClicked(ByVal sender As Object, ByVal param As Object) Implements Ievent.ItemClicked
 
    
     Private Sub ButApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButApply.Click
@@ -116,7 +116,7 @@ Public Class ctlProfileEditor
                 profileTable = New Hashtable(files.Length + 1)
 
                 For Each fl As String In files
-                    Dim ini2 As IniReaderWriter = New IniReaderWriter(fl)
+                    Dim ini2 As IniReader = New IniReader(fl)
                     ' The INI section name is the file name without its extension. For example,
                     ' "...\profile\Work" & Ext gives the section "Work", so the file name and the
                     ' section name must match.
@@ -282,7 +282,7 @@ Public Class ctlProfileEditor
         ' A new profile starts as a copy of every key of the current profile, written under the
         ' new section name.
         cloneProfile(CurrentProfile.profileName, dn, CurrentProfile.profilePath, np.profilePath)
-        Dim ini1 As IniReaderWriter = New IniReaderWriter(np.profilePath)
+        Dim ini1 As IniReader = New IniReader(np.profilePath)
         ini1.Section = dn
         Dim Params As New List(Of String)
         Params.Add(dn)
@@ -406,7 +406,7 @@ proceed:
     Protected Sub renameSection(ByVal curTxt As String, ByVal nwTxt As String, ByVal prfPath As String)
         ' A rename that only changes letter case leaves the section untouched.
         If curTxt.ToLower = nwTxt.ToLower Then Exit Sub
-        Dim ini1 As IniReaderWriter = New IniReaderWriter(prfPath)
+        Dim ini1 As IniReader = New IniReader(prfPath)
         ini1.Section = curTxt
         Dim ar As ArrayList = ini1.getAllKeys(curTxt)
         ' All keys are copied to the new section before the old section is deleted. A key that
@@ -423,8 +423,8 @@ proceed:
     ''' source section has no keys, nothing is written.
     ''' </summary>
     Protected Sub cloneProfile(ByVal sect As String, ByVal sect2 As String, ByVal prof1 As String, ByVal prof2 As String)
-        Dim ini1 As IniReaderWriter = New IniReaderWriter(prof1)
-        Dim ini2 As IniReaderWriter = New IniReaderWriter(prof2)
+        Dim ini1 As IniReader = New IniReader(prof1)
+        Dim ini2 As IniReader = New IniReader(prof2)
         ini1.Section = sect
         ini2.Section = sect2
         Dim ar As ArrayList = ini1.getAllKeys(sect)
@@ -437,5 +437,5 @@ proceed:
 
     End Sub
 
-    Public Event DataDispatched(ByVal sender As Object, ByVal param As Object, ByVal cmd As String) Implements iDockable.DataDispatched
+    Public Event DataDispatched(ByVal sender As Object, ByVal param As Object) Implements iDockable.DataDispatched
 End Class

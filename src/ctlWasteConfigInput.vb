@@ -62,7 +62,7 @@ Partial Public Class ctlWasteConfigInput
         RaiseEvent closing(Me, Nothing)
     End Sub
 
-    Public Event DockRequested(ByVal sender As Object, ByVal e As Object) Implements iDockable.DockRequested
+    Public Event DockRequested(ByVal sender As Object, ByVal e As EventArgs) Implements iDockable.DockRequested
 
     Public Function getTitle() As String Implements iDockable.getTitle
         Return "Waste Folder Config Input Editor"
@@ -72,7 +72,7 @@ Partial Public Class ctlWasteConfigInput
 
     End Sub
 
-    Public Event UnDockRequested(ByVal sender As Object, ByVal e As Object, ByVal undockInNewWindow As Boolean) Implements iDockable.UnDockRequested
+    Public Event UnDockRequested(ByVal sender As Object, ByVal e As Object) Implements iDockable.UnDockRequested
 
 
     Public Event eventHideToOccured(ByVal sender As Object, ByVal e As Object) Implements Ievent.eventHideToOccured
@@ -110,6 +110,31 @@ Partial Public Class ctlWasteConfigInput
         End If
         ' The panel holding TextBox1 and LinkLabel1 is always collapsed.
         SplitContainer1.Panel2Collapsed = True
+    End Sub
+
+    ''' <summary>
+    ''' Hooked by both constructors. Reports the new item, or the edited one with the action
+    ''' "edit", through ItemClicked, then closes the popup.
+    ''' </summary>
+    Private Sub butApply_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim ht As New Hashtable
+        Dim w As WasteItem = wItem
+        If IsNothing(w) Then
+            w = New WasteItem
+            w.id = System.Guid.NewGuid.ToString
+        Else
+            ht.Add("actiontype", "edit")
+        End If
+        w.title = txtTitle.Text
+        w.description = TxtDescription.Text
+        w.folder = LnkFolder.Tag
+        w.filter = CmbFilters.Text
+        w.FileTimeStamp = TimeSpan.FromDays(NumUpDown2.Value)
+        w.includeSubFolders = chkIncludeSubFolders.Checked
+        w.useShredder = ChkUseShredder.Checked
+        ht.Add("wasteitem", w)
+        RaiseEvent ItemClicked(Me, ht)
+        RaiseEvent eventOccured(Me, "apply")
     End Sub
 
     Private Sub LnkFolder_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LnkFolder.LinkClicked

@@ -3,7 +3,7 @@ Imports ObvaZo.Org.Mentalis.Files
 Imports ObvaZo.vbAccelerator.Components.Controls
 Public Class ctlWasteFolder
     Implements iDockable
-    Event DataDispatched(ByVal sender As Object, ByVal Message As Hashtable) Implements iDockable.DataDispatched
+    Event DataDispatched(ByVal sender As Object, ByVal Message As Object) Implements iDockable.DataDispatched
     Protected repository As String = SamHistoryWiper.Repository
     ''' <summary>
     ''' One file holds both the "Filters" section for the combo and one section per junk entry,
@@ -198,11 +198,11 @@ Public Class ctlWasteFolder
         Next
         Return ht
     End Function
-    Public Sub closeRequested() Implements iDockable.closingRequested
+    Public Sub closeRequested() Implements iDockable.closeRequested
         RaiseEvent closing(Me, Nothing)
     End Sub
     Public Event closing(ByVal sender As Object, ByVal obj As Object) Implements iDockable.closing
-    Public Event DockRequested(ByVal sender As Object) Implements iDockable.DockRequested
+    Public Event DockRequested(ByVal sender As Object, ByVal e As EventArgs) Implements iDockable.DockRequested
     Public Function getTitle() As String Implements iDockable.getTitle
         Return "Application Junk Management"
     End Function
@@ -211,7 +211,7 @@ Public Class ctlWasteFolder
 
     End Sub
 
-    Public Event UnDockRequested(ByVal sender As Object) Implements iDockable.UnDockRequested
+    Public Event UnDockRequested(ByVal sender As Object, ByVal e As Object) Implements iDockable.UnDockRequested
 
     Private Sub TlbExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TlbExit.Click
         RaiseEvent closing(Me, Nothing)
