@@ -65,7 +65,7 @@ Namespace Org.Mentalis.Files
             Dim lines As List(Of String) = readLines()
             Dim i As Integer = findKey(lines, section, key)
             If i > -1 Then
-                lines(i) = key & "=" & value
+                lines(i) = lines(i).Substring(0, lines(i).IndexOf("=") + 1) & value
             Else
                 Dim start As Integer = findSection(lines, section)
                 If start < 0 Then

@@ -544,7 +544,7 @@ Partial Public Class WinStartupManager
 
     End Sub
 
-    Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As EventArgs)
+    Private Sub ListView1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As EventArgs) Handles ctlWSMListView.SelectedIndexChanged
         Dim filePath As String = ""
         Try
             ' With no focused row, filePath stays "" and the label is hidden.

@@ -120,7 +120,7 @@ Public Class ctlProfileEditor
                     ' The INI section name is the file name without its extension. For example,
                     ' "...\profile\Work" & Ext gives the section "Work", so the file name and the
                     ' section name must match.
-                    Dim sectionnm As String = fl.Substring(fl.LastIndexOf("\") + 1)
+                    Dim sectionnm As String = IO.Path.GetFileName(fl)
                     sectionnm = sectionnm.Substring(0, sectionnm.Length - CurrentProfile.Ext.Length)
                     Dim prof As New ProfileStruct
                     Dim Params As New List(Of String)
@@ -160,8 +160,8 @@ Public Class ctlProfileEditor
                     If sectionnm = profile.profileName Then
                         If profile.totalClean > 0 Then
                             totalcleaned = SamHistoryWiper.getInGMK(profile.totalClean)
-                            Params.Add(totalcleaned)
                         End If
+                        Params.Add(totalcleaned)
                         Params.Add("Active Profile")
                         addValuesToTable(Params, Color.Red)
                         CombTType.Text = profile.Timetype

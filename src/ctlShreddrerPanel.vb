@@ -9,13 +9,22 @@ Public Class ctlShreddrerPanel
     Public Event eventOccured(ByVal sender As Object, ByVal e As Object) Implements Ievent.eventOccured
     Public Event ItemClicked(ByVal sender As Object, ByVal e As Object) Implements Ievent.ItemClicked
 
-    Private Sub ChkTurnOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkTurnOn.CheckedChanged
+    ''' <summary>
+    ''' The handlers are hooked after InitializeComponent, whose settings are not the user's.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        AddHandler ChkTurnOn.CheckedChanged, AddressOf ChkTurnOn_CheckedChanged
+        AddHandler TrackBar1.ValueChanged, AddressOf TrackBar1_ValueChanged
+    End Sub
+
+    Private Sub ChkTurnOn_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If IsNothing(aShredderData) Then aShredderData = New ShredderData
         aShredderData.enabled = ChkTurnOn.Checked
         RaiseEvent ItemClicked(Me, Nothing)
     End Sub
 
-    Private Sub TrackBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar1.ValueChanged
+    Private Sub TrackBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If IsNothing(aShredderData) Then aShredderData = New ShredderData
         aShredderData.eraseCount = TrackBar1.Value
         LblPasses.Text = TrackBar1.Value & " pass(es)"
