@@ -58,7 +58,7 @@ Module SamHistoryWiper
         If isLockDownStarted() Then logDebug.WriteLine("The trial period is over.")
         CurrentProfile = loadCurrentProfile()
         fMainForm = New frmMain
-        If TrialMode Then fMainForm.showRegistration()
+        If TrialMode Then AddHandler fMainForm.Shown, Sub(sender As Object, e As EventArgs) fMainForm.showRegistration()
         Application.Run(fMainForm)
         logDebug.Close()
     End Sub

@@ -6,8 +6,8 @@ Imports Microsoft.Win32
     Public profilePath As String
     Public profileName As String
     Public Interval As TimeSpan
-    Public TimeInterval As Int32
-    Public Timetype As String
+    Public TimeInterval As Int32 = 30
+    Public Timetype As String = "Minutes"
     Public lastRun As String
     Public isDirty As Boolean
     Public isScheduled As Boolean

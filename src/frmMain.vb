@@ -18,6 +18,14 @@ Public Class frmMain
         showDiskSpace()
     End Sub
 
+    ''' <summary>
+    ''' Keeps the current profile's name under AppRegKey for the next start: listing the profiles
+    ''' names each of them there.
+    ''' </summary>
+    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        CurrentProfile.setProfileName(CurrentProfile.profileName)
+    End Sub
+
     Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
         ' Buttons are matched by their lowercased Text, as in the tools' own toolbars.
         Select Case LCase(e.Button.Text)

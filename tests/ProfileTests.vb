@@ -45,6 +45,22 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
+    Public Sub TheCurrentProfileIsStillCurrentAtTheNextStartAfterTheListShowedOthers()
+        freshProgram()
+        Dim other As New ProfileStruct("Other")
+        Dim ini As New IniReader(other.profilePath)
+        ini.Write("Other", "TimeType", "Days")
+        SamHistoryWiper.CurrentProfile.setProfileName("Default")
+        Dim main As frmMain = showMainWindow()
+        clickToolBar(main.ToolBar1, "Profiles")
+        Dim editor As ctlProfileEditor = main.DockPanel.Controls(0)
+        Assert.Equal("Active Profile", row(editor, "Default")(4))
+        Assert.Equal("Other Profile", row(editor, "Other")(4))
+        main.Close()
+        Assert.Equal("Default", SamHistoryWiper.loadCurrentProfile().profileName)
+    End Sub
+
+    <Fact>
     Public Sub ANewProfileCopiesTheCurrentOneAndARenameMovesItsSection()
         freshProgram()
         Dim current As ProfileStruct = SamHistoryWiper.CurrentProfile
