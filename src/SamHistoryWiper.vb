@@ -161,8 +161,8 @@ Module SamHistoryWiper
 
     Public Function getTrialMessage() As String
         Dim sw As New IO.StringWriter
-        sw.WriteLine("The " & trialDays & " day trial period of " & productName & " is over.")
-        sw.WriteLine("This feature is available only in the purchased version.")
+        sw.WriteLine("You are using the trial version of " & productName & ".")
+        sw.WriteLine("Once its " & trialDays & " day trial period is over, this feature is available only in the purchased version.")
         sw.WriteLine("Would you like to purchase " & productName & " now?")
         Return sw.ToString
     End Function

@@ -110,11 +110,9 @@ Public Class JunkItemTests
 
     <Fact>
     Public Sub RemoveDeletesTheItemsSectionAndDispatchesItsTitle()
-        Dim dir As String = freshProgram()
+        freshProgram()
         showInForm(New ctlWasteFolder).Close()
-        Dim ini As New IniReader(Path.Combine(dir, "prvWstList.dat"))
-        ini.Write("id1", "Title", "Temp files")
-        ini.Write("id2", "Title", "Old logs")
+        Dim ini As IniReader = addJunkItems()
         Dim junk As New ctlWasteFolder
         Dim frm As Form = showInForm(junk)
         Dim dispatched As Hashtable = Nothing

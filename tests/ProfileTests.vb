@@ -20,10 +20,8 @@ Public Class ProfileTests
 
     <Fact>
     Public Sub ApplyKeepsTheScheduleAndTheTreeSelectionForTheNextOpening()
-        Dim dir As String = freshProgram()
-        Dim ini As New IniReader(Path.Combine(dir, "prvWstList.dat"))
-        ini.Write("id1", "Title", "Temp files")
-        ini.Write("id2", "Title", "Old logs")
+        freshProgram()
+        addJunkItems()
         Dim main As frmMain = showMainWindow()
         clickToolBar(main.ToolBar1, "Profiles")
         Dim editor As ctlProfileEditor = main.DockPanel.Controls(0)

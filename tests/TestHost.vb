@@ -24,6 +24,16 @@ Public Module TestHost
         Return dir
     End Function
 
+    ''' <summary>
+    ''' Two junk items, "Temp files" and "Old logs", in the junk manager's file.
+    ''' </summary>
+    Public Function addJunkItems() As Org.Mentalis.Files.IniReader
+        Dim ini As New Org.Mentalis.Files.IniReader(Path.Combine(SamHistoryWiper.Repository, "prvWstList.dat"))
+        ini.Write("id1", "Title", "Temp files")
+        ini.Write("id2", "Title", "Old logs")
+        Return ini
+    End Function
+
     Public Function newFolder() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "obvazo-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(dir)
