@@ -112,3 +112,19 @@ Public Class SpaceExplorerTests
         frm.Close()
     End Sub
 End Class
+
+Public Class ChartControlTests
+    <Fact>
+    Public Sub ChartTypeListAndLegendBoxDriveTheChart()
+        Dim ctl As New IfChartControl
+        Dim frm As Form = showInForm(ctl)
+        Assert.Equal("pie", ctl.ComboBox1.Items(0))
+        ctl.ComboBox1.Text = "BAR"
+        Assert.Equal(Chart2DTypeEnum.Bar, ctl.C1Chart1.ChartGroups(0).ChartType)
+        ctl.ComboBox1.Text = "radar"
+        Assert.Equal(Chart2DTypeEnum.Bar, ctl.C1Chart1.ChartGroups(0).ChartType)
+        ctl.ChkShowLegend.Checked = False
+        Assert.False(ctl.C1Chart1.Legend.Visible)
+        frm.Close()
+    End Sub
+End Class

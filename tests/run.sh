@@ -8,7 +8,7 @@ packages=$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')
 export HOME=$(mktemp -d) windir=$(mktemp -d) MONO_IOMAP=all
 export TMPDIR=$HOME
 set +e
-xvfb-run -a -s "-screen 0 1280x900x24" mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+timeout 1200 xvfb-run -a -s "-screen 0 1280x900x24" mono "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
   tests/bin/Debug/net48/Tests.dll -parallel none -noshadow | tee "$HOME/out.txt"
 status=${PIPESTATUS[0]}
 set -e
