@@ -41,7 +41,7 @@ Public Class FolderExplorerClass
     ''' <summary>
     ''' The size of all files below the folder; what can't be read, and links, are skipped.
     ''' </summary>
-    Public Function getFolderSize(ByVal dir As DirectoryInfo) As Long
+    Private Function getFolderSize(ByVal dir As DirectoryInfo) As Long
         Dim size As Long = 0
         Try
             For Each f As FileInfo In dir.GetFiles()
