@@ -19,15 +19,15 @@ Module GeneralModule
         Dim fLen As Integer = Len(fileName)
 
         Dim lastIndex As Integer = fileName.LastIndexOf("\")
-        Dim frontslash As Integer = fileName.LastIndexOf("/")
+        Dim frontslash As Integer = fileName.IndexOf("/")
 
         ' Any exception here is swallowed and fileName keeps its last assigned value.
         Try
             ' A slash at index 0 or 1 is not treated as a switch, so such a string goes to the
             ' extension search instead.
             If frontslash > 1 Then
-                ' Cuts at the last forward slash, taken as the start of a switch, and also drops
-                ' the character before it. For "app.exe /s" the slash is at 8, so Substring(0, 7)
+                ' Cuts at the first forward slash, where the switches start, and also drops the
+                ' character before it. For "app.exe /s /q" the slash is at 8, so Substring(0, 7)
                 ' gives "app.exe".
                 fileName = fileName.Substring(0, frontslash - 1)
             Else

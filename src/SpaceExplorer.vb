@@ -414,6 +414,7 @@ Public Class SpaceExplorer
     ''' </summary>
     Protected Sub FolderScanRequestedEvent(ByVal sender As Object, ByVal FullPath As String)
         Dim tnode As TreeNode = FolderTree.SelectedNode
+        tnode.Expand()
         If tnode.Nodes.Count > 0 Then
             Dim t As TreeNode = Nothing
             For Each t In tnode.Nodes

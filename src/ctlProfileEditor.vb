@@ -131,9 +131,9 @@ Public Class ctlProfileEditor
                         For Each s As String In ar
                             Dim txStr As String = ""
                             txStr = ini2.ReadString(sectionnm, s, "")
-                            ' The Selected Item column counts the keys whose value is "true" in
-                            ' any letter case.
-                            If LCase(txStr) = "true" Then
+                            ' The Selected Item column counts the tasks whose value is "true" in
+                            ' any letter case; UseShredder is a setting, not a task.
+                            If LCase(txStr) = "true" And s <> "UseShredder" Then
                                 Ercount += 1
                             End If
                         Next
@@ -292,7 +292,7 @@ Public Class ctlProfileEditor
             For Each s As String In ar
                 Dim tx As String = ""
                 tx = ini1.ReadString(dn, s, "")
-                If LCase(tx) = "true" Then
+                If LCase(tx) = "true" And s <> "UseShredder" Then
                     Ercount += 1
                 End If
             Next
@@ -395,6 +395,7 @@ proceed:
         Try
             System.IO.File.Move(ocProf.profilePath, nProf.profilePath)
             renameSection(ocProf.profileName, nProf.profileName, nProf.profilePath)
+            If CurrentProfile.profileName = ocProf.profileName Then CurrentProfile.setProfileName(nPrName)
             lvItem.Text = nPrName
             ' Sub-item 4 is the Status column: Name, Selected Item, Last run time, Cummulative,
             ' Status.

@@ -10,6 +10,14 @@ Public Class frmMain
     ''' The Cookie Manager's keep list, one cookie a line.
     ''' </summary>
     Private cookieListFile As String = Path.Combine(Repository, "cookies.lst")
+    ''' <summary>
+    ''' The junk-item manager that the clean-task tree is built from; the toolbar opens this same one.
+    ''' </summary>
+    Private junk As ctlWasteFolder
+    ''' <summary>
+    ''' The profile whose checks the clean-task tree shows.
+    ''' </summary>
+    Private treeProfile As String
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = productName
@@ -37,15 +45,18 @@ Public Class frmMain
             Case "cookie manager"
                 Dim cookies As New CookieManager
                 cookies.populateCookies()
-                cookies.set2ndList(loadCookieList())
                 AddHandler cookies.ListPostedEvent, AddressOf cookieListPosted
                 openTool(cookies)
+                ' Read once openTool has closed, and so saved, an open Cookie Manager; the kept
+                ' cookies then leave the all-cookies list, as the tool's moves expect.
+                cookies.set2ndList(loadCookieList())
+                cookies.addCheckItemsTo(cookies.chkCookiesList, cookies.chkSaveCookies)
             Case "startup manager"
                 openTool(New WinStartupManager)
             Case "shredder"
                 openTool(New CtlShredderMain)
             Case "junk items"
-                openTool(New ctlWasteFolder)
+                If TypeOf junk.FindForm() Is FormUndockable Then junk.FindForm().Activate() Else openTool(junk)
             Case "profiles"
                 Dim editor As New ctlProfileEditor
                 editor.setProfilePath(CurrentProfile)
@@ -62,6 +73,16 @@ Public Class frmMain
     ''' </summary>
     Public Sub openTool(ByVal ctl As Control)
         If Not IsNothing(currentTool()) Then currentTool().closeRequested()
+        If ctl IsNot junk Then hookTool(ctl)
+        DockPanel.Controls.Clear()
+        DockPanel.Controls.Add(ctl)
+        ctl.Dock = DockStyle.Fill
+    End Sub
+
+    ''' <summary>
+    ''' Hands the tool's events to the main window; the junk manager's once, when it is built.
+    ''' </summary>
+    Private Sub hookTool(ByVal ctl As Control)
         Dim dockable As iDockable = CType(ctl, iDockable)
         AddHandler dockable.closing, AddressOf toolClosing
         AddHandler dockable.UnDockRequested, AddressOf toolUnDockRequested
@@ -71,9 +92,6 @@ Public Class frmMain
             AddHandler ev.eventOccured, AddressOf toolClosing
             AddHandler ev.eventHideToOccured, AddressOf toolClosing
         End If
-        DockPanel.Controls.Clear()
-        DockPanel.Controls.Add(ctl)
-        ctl.Dock = DockStyle.Fill
     End Sub
 
     ''' <summary>
@@ -86,11 +104,12 @@ Public Class frmMain
 
     ''' <summary>
     ''' Removes the tool from the dock panel or from its FormUndockable; a tool that is already
-    ''' gone is left alone. A keep list or a table that comes with it is saved or shown first.
+    ''' gone is left alone. A keep list that comes with it is saved first, as Save does: not once
+    ''' the trial period is over. The junk manager's table is not shown (the tree follows its
+    ''' DataDispatched), and the junk manager is kept for the next opening.
     ''' </summary>
     Protected Sub toolClosing(ByVal sender As Object, ByVal e As Object)
-        If TypeOf e Is CheckedListBox.ObjectCollection Then saveCookieList(e)
-        If TypeOf e Is Hashtable Then updateCleanTaskTree(e)
+        If TypeOf e Is CheckedListBox.ObjectCollection AndAlso Not (TrialMode And isLockDownStarted()) Then saveCookieList(e)
         Dim ctl As Control = TryCast(sender, Control)
         If IsNothing(ctl) OrElse ctl.IsDisposed Then Return
         If DockPanel.Controls.Contains(ctl) Then
@@ -105,7 +124,7 @@ Public Class frmMain
             Return
         End If
         ' The tool may still be in the handler that raised the event.
-        Me.BeginInvoke(New MethodInvoker(AddressOf ctl.Dispose))
+        If ctl IsNot junk Then Me.BeginInvoke(New MethodInvoker(AddressOf ctl.Dispose))
     End Sub
 
     ''' <summary>
@@ -164,15 +183,24 @@ Public Class frmMain
     ''' profile's file is written the first time, so that the profile editor lists it.
     ''' </summary>
     Protected Sub loadCleanTaskTree()
-        Dim junk As New ctlWasteFolder
+        junk = New ctlWasteFolder
+        hookTool(junk)
         junk.getTable()
         Dim nodes As List(Of TreeNode) = junk.getNodes(0, 0)
         If Not IsNothing(nodes) Then TaskTree.Nodes.AddRange(nodes.ToArray)
-        Dim ini As New IniReader(CurrentProfile.profilePath)
-        For Each nd As TreeNode In TaskTree.Nodes
-            nd.Checked = ini.ReadBoolean(CurrentProfile.profileName, nd.Text, False)
-        Next
+        loadTreeChecks(CurrentProfile.profilePath, CurrentProfile.profileName)
         If Not File.Exists(CurrentProfile.profilePath) Then synchCleanTaskTree(CurrentProfile.profilePath, CurrentProfile.profileName)
+    End Sub
+
+    ''' <summary>
+    ''' Checks each clean task as the profile's section says; the tree then shows that profile.
+    ''' </summary>
+    Private Sub loadTreeChecks(ByVal profilePath As String, ByVal profileName As String)
+        Dim ini As New IniReader(profilePath)
+        For Each nd As TreeNode In TaskTree.Nodes
+            nd.Checked = ini.ReadBoolean(profileName, nd.Text, False)
+        Next
+        treeProfile = profileName
     End Sub
 
     ''' <summary>
@@ -206,9 +234,11 @@ Public Class frmMain
 
     ''' <summary>
     ''' Writes into the profile's section each clean task's checked state (key: the task's title)
-    ''' and the current profile's schedule, which the profile editor reads back.
+    ''' and the current profile's schedule, which the profile editor reads back. A profile other
+    ''' than the one the tree shows first gives the tree its own checks.
     ''' </summary>
     Public Sub synchCleanTaskTree(ByVal profilePath As String, ByVal profileName As String)
+        If profileName <> treeProfile Then loadTreeChecks(profilePath, profileName)
         Dim ini As New IniReader(profilePath)
         For Each nd As TreeNode In TaskTree.Nodes
             ini.Write(profileName, nd.Text, nd.Checked)

@@ -1,3 +1,5 @@
+Imports Microsoft.Win32
+
 Public Class CookieTests
     ''' <summary>
     ''' Opens the delete to the test; the Delete button asks first with a message box.
@@ -19,7 +21,7 @@ Public Class CookieTests
     End Function
 
     <Fact>
-    Public Sub KeepListMovesCheckedCookiesBothWaysAndSurvivesReopening()
+    Public Sub KeepListMovesCheckedCookiesBothWaysAndSurvivesARestartAndReopening()
         freshProgram()
         Dim dir As String = cookieFolder()
         Dim main As frmMain = showMainWindow()
@@ -31,16 +33,44 @@ Public Class CookieTests
         cookies.imgButSaveToList.PerformClick()
         Assert.Equal({a}, cookies.chkSaveCookies.Items.Cast(Of String).ToArray)
         Assert.Equal({b}, cookies.chkCookiesList.Items.Cast(Of String).ToArray)
+        cookies.chkCookiesList.SetItemChecked(0, True)
+        cookies.imgButSaveToList.PerformClick()
         clickToolBar(cookies.ToolBar1, "Save")
         clickToolBar(cookies.ToolBar1, "Close")
         Assert.IsType(Of ctlShowTip)(main.DockPanel.Controls(0))
+        main.Close()
 
+        ' After a restart the kept cookies stand in the keep list alone; moving one back keeps the other.
+        main = showMainWindow()
         clickToolBar(main.ToolBar1, "Cookie Manager")
         cookies = main.DockPanel.Controls(0)
-        Assert.Equal({a}, cookies.chkSaveCookies.Items.Cast(Of String).ToArray)
+        Assert.Equal({a, b}, cookies.chkSaveCookies.Items.Cast(Of String).ToArray)
+        Assert.Empty(cookies.chkCookiesList.Items)
         cookies.chkSaveCookies.SetItemChecked(0, True)
         cookies.ImgbutRemoveFromList.PerformClick()
-        Assert.Empty(cookies.chkSaveCookies.Items)
+        Assert.Equal({b}, cookies.chkSaveCookies.Items.Cast(Of String).ToArray)
+        ' Opening the tool again closes, and so saves, the open one before the list is read.
+        clickToolBar(main.ToolBar1, "Cookie Manager")
+        cookies = main.DockPanel.Controls(0)
+        Assert.Equal({b}, cookies.chkSaveCookies.Items.Cast(Of String).ToArray)
+        Assert.Equal({a}, cookies.chkCookiesList.Items.Cast(Of String).ToArray)
+        Assert.Equal({b}, File.ReadAllLines(Path.Combine(SamHistoryWiper.Repository, "cookies.lst")))
+        main.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OnceTheTrialIsOverClosingTheToolWritesNoKeepList()
+        freshProgram()
+        Registry.CurrentUser.CreateSubKey(SamHistoryWiper.AppRegKey).SetValue("firstRun", Now.AddDays(-76).ToString("o"))
+        cookieFolder()
+        Dim main As frmMain = showMainWindow()
+        clickToolBar(main.ToolBar1, "Cookie Manager")
+        Dim cookies As CookieManager = main.DockPanel.Controls(0)
+        cookies.chkCookiesList.SetItemChecked(0, True)
+        cookies.imgButSaveToList.PerformClick()
+        clickToolBar(cookies.ToolBar1, "Close")
+        Assert.IsType(Of ctlShowTip)(main.DockPanel.Controls(0))
+        Assert.False(File.Exists(Path.Combine(SamHistoryWiper.Repository, "cookies.lst")))
         main.Close()
     End Sub
 

@@ -124,6 +124,40 @@ Public Class JunkItemTests
         Assert.Equal(New Object() {"Filters", "id2"}, ini.GetSectionNames.ToArray)
         frm.Close()
     End Sub
+
+    Private Function taskTitles(ByVal main As frmMain) As String()
+        Return main.TaskTree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(t) t).ToArray
+    End Function
+
+    <Fact>
+    Public Sub TheTaskNodesEditOpensTheOpenJunkManagersEditorAndAfterSaveTheTreeHoldsTheFilesTitles()
+        freshProgram()
+        showInForm(New ctlWasteFolder).Close()
+        Dim ini As IniReader = addJunkItems()
+        Dim main As frmMain = showMainWindow()
+        clickToolBar(main.ToolBar1, "Junk Items")
+        Dim junk As ctlWasteFolder = main.DockPanel.Controls(0)
+        Dim temp As ListViewItem = junk.CtlListview1.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Temp files")
+        temp.Selected = True
+        main.TaskTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Temp files").ContextMenu.MenuItems(0).PerformClick()
+        Application.DoEvents()
+        Dim editor As ctlWasteConfigInput = Application.OpenForms.OfType(Of frmPopup).Single(Function(f) f.Owner Is main).Controls(0)
+        Assert.Equal("Temp files", editor.txtTitle.Text)
+        editor.txtTitle.Text = "Old temp files"
+        editor.butApply.PerformClick()
+        Assert.Equal("Old temp files", temp.Text)
+        Assert.Equal({"Old logs", "Old temp files"}, taskTitles(main))
+
+        temp.Selected = False
+        junk.CtlListview1.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "Old logs").Selected = True
+        junk.tlbRemoveFolder.PerformClick()
+        answerDialog(DialogResult.OK)
+        junk.tlbSave.PerformClick()
+        Assert.Equal({"Old temp files"}, taskTitles(main))
+        Assert.Equal(New Object() {"Filters", "id1"}, ini.GetSectionNames.ToArray)
+        Assert.Equal("Old temp files", ini.ReadString("id1", "Title"))
+        main.Close()
+    End Sub
 End Class
 
 Public Class PopupTests

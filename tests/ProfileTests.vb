@@ -18,16 +18,26 @@ Public Class ProfileTests
         Return editor.ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = name).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text).ToArray
     End Function
 
+    Private Sub selectRow(ByVal editor As ctlProfileEditor, ByVal name As String)
+        editor.ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = name).Selected = True
+    End Sub
+
+    Private Function checkedTasks(ByVal main As frmMain) As String()
+        Return main.TaskTree.Nodes.Cast(Of TreeNode).Where(Function(n) n.Checked).Select(Function(n) n.Text).ToArray
+    End Function
+
     <Fact>
-    Public Sub ApplyKeepsTheScheduleAndTheTreeSelectionForTheNextOpening()
+    Public Sub ApplyKeepsTheScheduleAndTheTreeSelectionForTheNextOpeningAndEachProfileItsOwnChecks()
         freshProgram()
         addJunkItems()
+        Dim home As New IniReader(New ProfileStruct("Home").profilePath)
+        home.Write("Home", "Old logs", True)
         Dim main As frmMain = showMainWindow()
         clickToolBar(main.ToolBar1, "Profiles")
         Dim editor As ctlProfileEditor = main.DockPanel.Controls(0)
-        Assert.Equal({"Default", "1", "Never", "0 byte", "Active Profile"}, row(editor, "Default"))
-        main.TaskTree.Nodes(1).Checked = True
-        editor.ListView1.Items(0).Selected = True
+        Assert.Equal({"Default", "0", "Never", "0 byte", "Active Profile"}, row(editor, "Default"))
+        main.TaskTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Temp files").Checked = True
+        selectRow(editor, "Default")
         editor.NUpDownTime.Value = 2
         editor.CombTType.Text = "Hours"
         editor.ButApply.PerformClick()
@@ -36,14 +46,26 @@ Public Class ProfileTests
 
         clickToolBar(main.ToolBar1, "Profiles")
         editor = main.DockPanel.Controls(0)
-        Assert.Equal("2", row(editor, "Default")(1))
+        Assert.Equal("1", row(editor, "Default")(1))
         Assert.Equal(2D, editor.NUpDownTime.Value)
         Assert.Equal("Hours", editor.CombTType.Text)
+
+        ' Applying another profile shows its own checks and leaves them in its file.
+        selectRow(editor, "Home")
+        editor.ButApply.PerformClick()
+        Assert.Equal({"Old logs"}, checkedTasks(main))
+        Assert.True(home.ReadBoolean("Home", "Old logs", False))
+        Assert.False(home.ReadBoolean("Home", "Temp files", True))
+        clickToolBar(main.ToolBar1, "Profiles")
+        editor = main.DockPanel.Controls(0)
+        selectRow(editor, "Default")
+        editor.ButApply.PerformClick()
+        Assert.Equal({"Temp files"}, checkedTasks(main))
         main.Close()
     End Sub
 
     <Fact>
-    Public Sub TheCurrentProfileIsStillCurrentAtTheNextStartAfterTheListShowedOthers()
+    Public Sub TheCurrentProfileIsStillCurrentAtTheNextStartAfterTheListShowedOthersAndUnderItsNewNameAfterARename()
         freshProgram()
         Dim other As New ProfileStruct("Other")
         Dim ini As New IniReader(other.profilePath)
@@ -56,6 +78,16 @@ Public Class ProfileTests
         Assert.Equal("Other Profile", row(editor, "Other")(4))
         main.Close()
         Assert.Equal("Default", SamHistoryWiper.loadCurrentProfile().profileName)
+
+        main = showMainWindow()
+        clickToolBar(main.ToolBar1, "Profiles")
+        editor = main.DockPanel.Controls(0)
+        selectRow(editor, "Default")
+        answerDialog(DialogResult.OK, "Main")
+        editor.TlbRename.PerformClick()
+        Assert.Equal("Profile renamed", row(editor, "Main")(4))
+        main.Close()
+        Assert.Equal("Main", SamHistoryWiper.loadCurrentProfile().profileName)
     End Sub
 
     <Fact>

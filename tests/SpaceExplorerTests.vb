@@ -85,6 +85,40 @@ Public Class FolderChartTests
         Assert.Equal("/data/folder12", requested)
         frm.Close()
     End Sub
+
+    <Fact>
+    Public Sub DoubleClickOnASliceOfAClosedFoldersPieSelectsAndScansTheSubfolder()
+        freshProgram()
+        Dim scanDir As String = Path.Combine(newFolder(), "scan")
+        Directory.CreateDirectory(Path.Combine(scanDir, "videos", "inner"))
+        Directory.CreateDirectory(Path.Combine(scanDir, "music"))
+        Directory.CreateDirectory(Path.Combine(scanDir, "docs"))
+        writeFile(Path.Combine(scanDir, "videos", "inner", "a"), 3000)
+        writeFile(Path.Combine(scanDir, "music", "a"), 2000)
+        writeFile(Path.Combine(scanDir, "docs", "a"), 1000)
+        Dim explorer As New SpaceExplorer
+        explorer.setAppKey(SamHistoryWiper.AppRegKey)
+        Dim frm As Form = showInForm(explorer)
+        ' Down the tree to scan as the user opens it, leaving scan's own node closed.
+        Dim node As TreeNode = explorer.FolderTree.Nodes(0).Nodes.Cast(Of TreeNode).Where(Function(n) scanDir.StartsWith(CStr(n.Tag))).OrderBy(Function(n) CStr(n.Tag).Length).Last
+        For Each name As String In scanDir.Substring(CStr(node.Tag).Length).Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+            node.Expand()
+            node = node.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = name)
+        Next
+        explorer.FolderTree.SelectedNode = node
+        explorer.ChartStatisticToolStripMenuItem.PerformClick()
+        Assert.True(waitFor(Function() explorer.GraphPanel.Controls.Count > 0 AndAlso TypeOf explorer.GraphPanel.Controls(0) Is C1Chart AndAlso explorer.FolderTree.Enabled))
+        Assert.False(node.IsExpanded)
+        Dim chart As C1Chart = explorer.GraphPanel.Controls(0)
+        Dim videos As Integer = Enumerable.Range(0, 3).Single(Function(i) Path.Combine(scanDir, "videos").Equals(chart.ChartGroups(0).ChartData.SeriesList(i).Tag))
+        mouse(chart, "OnMouseDoubleClick", pointOnSlice(chart, videos), MouseButtons.Left)
+        Assert.Equal("videos", explorer.FolderTree.SelectedNode.Text)
+        Assert.True(waitFor(Function() explorer.GraphPanel.Controls(0) IsNot chart AndAlso explorer.FolderTree.Enabled))
+        chart = explorer.GraphPanel.Controls(0)
+        Assert.Equal(Path.Combine(scanDir, "videos", "inner"), chart.ChartGroups(0).ChartData.SeriesList(0).Tag)
+        Assert.Equal({"docs", "music", "videos"}, node.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(t) t).ToArray)
+        frm.Close()
+    End Sub
 End Class
 
 Public Class SpaceExplorerTests

@@ -86,6 +86,7 @@ Public Class GeneralModuleTests
         Environment.SetEnvironmentVariable("Temp", newFolder())
         Assert.Equal("C:\Program Files\a.exe", GeneralModule.getExecutable("""C:\Program Files\a.exe"" /s"))
         Assert.Equal("C:\x\run.exe", GeneralModule.getExecutable("C:\x\run.exe -q"))
+        Assert.Equal("C:\Tools\backup.exe", GeneralModule.getExecutable("C:\Tools\backup.exe /min /silent"))
         Assert.Equal("notthere.exe", GeneralModule.getExecutable("notthere.exe -q"))
         File.WriteAllText(Path.Combine(windir, "tool.bat"), "")
         Assert.Equal(Path.Combine(windir, "tool.bat"), GeneralModule.getExecutable("tool.bat arg"))

@@ -83,6 +83,27 @@ Public Module TestHost
     End Function
 
     ''' <summary>
+    ''' Answers the next modal dialog (a message box or an input box) within ten seconds, as the
+    ''' user would: types the text into its text box and closes it with the result. A test calls it
+    ''' just before the click that opens the dialog, so that the run never waits on one.
+    ''' </summary>
+    Public Sub answerDialog(ByVal result As DialogResult, Optional ByVal text As String = "")
+        Dim until As Date = Now.AddSeconds(10)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
+                                   If IsNothing(dialog) And Now < until Then Return
+                                   timer.Dispose()
+                                   If IsNothing(dialog) Then Return
+                                   For Each box As TextBox In dialog.Controls.OfType(Of TextBox)()
+                                       box.Text = text
+                                   Next
+                                   dialog.DialogResult = result
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>
     ''' The main window as Main creates it, shown.
     ''' </summary>
     Public Function showMainWindow() As frmMain
