@@ -17,7 +17,7 @@ Public Class frmMain
     ''' <summary>
     ''' The profile whose checks the clean-task tree shows.
     ''' </summary>
-    Private treeProfile As String
+    Private treeProfile As ProfileStruct
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = productName
@@ -189,6 +189,7 @@ Public Class frmMain
         Dim nodes As List(Of TreeNode) = junk.getNodes(0, 0)
         If Not IsNothing(nodes) Then TaskTree.Nodes.AddRange(nodes.ToArray)
         loadTreeChecks(CurrentProfile.profilePath, CurrentProfile.profileName)
+        treeProfile = CurrentProfile
         If Not File.Exists(CurrentProfile.profilePath) Then synchCleanTaskTree(CurrentProfile.profilePath, CurrentProfile.profileName)
     End Sub
 
@@ -200,7 +201,6 @@ Public Class frmMain
         For Each nd As TreeNode In TaskTree.Nodes
             nd.Checked = ini.ReadBoolean(profileName, nd.Text, False)
         Next
-        treeProfile = profileName
     End Sub
 
     ''' <summary>
@@ -238,7 +238,8 @@ Public Class frmMain
     ''' than the one the tree shows first gives the tree its own checks.
     ''' </summary>
     Public Sub synchCleanTaskTree(ByVal profilePath As String, ByVal profileName As String)
-        If profileName <> treeProfile Then loadTreeChecks(profilePath, profileName)
+        If profileName <> treeProfile.profileName Then loadTreeChecks(profilePath, profileName)
+        treeProfile = CurrentProfile
         Dim ini As New IniReader(profilePath)
         For Each nd As TreeNode In TaskTree.Nodes
             ini.Write(profileName, nd.Text, nd.Checked)

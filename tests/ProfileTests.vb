@@ -67,6 +67,7 @@ Public Class ProfileTests
     <Fact>
     Public Sub TheCurrentProfileIsStillCurrentAtTheNextStartAfterTheListShowedOthersAndUnderItsNewNameAfterARename()
         freshProgram()
+        addJunkItems()
         Dim other As New ProfileStruct("Other")
         Dim ini As New IniReader(other.profilePath)
         ini.Write("Other", "TimeType", "Days")
@@ -86,6 +87,13 @@ Public Class ProfileTests
         answerDialog(DialogResult.OK, "Main")
         editor.TlbRename.PerformClick()
         Assert.Equal("Profile renamed", row(editor, "Main")(4))
+        main.TaskTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Old logs").Checked = True
+        clickToolBar(main.ToolBar1, "Profiles")
+        editor = main.DockPanel.Controls(0)
+        selectRow(editor, "Main")
+        editor.ButApply.PerformClick()
+        Assert.Equal({"Old logs"}, checkedTasks(main))
+        Assert.True(New IniReader(New ProfileStruct("Main").profilePath).ReadBoolean("Main", "Old logs", False))
         main.Close()
         Assert.Equal("Main", SamHistoryWiper.loadCurrentProfile().profileName)
     End Sub
