@@ -396,6 +396,7 @@ proceed:
             System.IO.File.Move(ocProf.profilePath, nProf.profilePath)
             renameSection(ocProf.profileName, nProf.profileName, nProf.profilePath)
             If CurrentProfile.profileName = ocProf.profileName Then CurrentProfile.setProfileName(nPrName)
+            If profile.profileName = ocProf.profileName Then profile = nProf
             lvItem.Text = nPrName
             ' Sub-item 4 is the Status column: Name, Selected Item, Last run time, Cummulative,
             ' Status.

@@ -88,12 +88,10 @@ Public Class ProfileTests
         editor.TlbRename.PerformClick()
         Assert.Equal("Profile renamed", row(editor, "Main")(4))
         main.TaskTree.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "Old logs").Checked = True
-        clickToolBar(main.ToolBar1, "Profiles")
-        editor = main.DockPanel.Controls(0)
-        selectRow(editor, "Main")
         editor.ButApply.PerformClick()
         Assert.Equal({"Old logs"}, checkedTasks(main))
         Assert.True(New IniReader(New ProfileStruct("Main").profilePath).ReadBoolean("Main", "Old logs", False))
+        Assert.False(File.Exists(New ProfileStruct("Default").profilePath))
         main.Close()
         Assert.Equal("Main", SamHistoryWiper.loadCurrentProfile().profileName)
     End Sub
