@@ -279,8 +279,9 @@ Public Class ChartManagerCls
 
         Dim sldData As ChartData = c1Chart1.ChartGroups(0).ChartData
         ' Clearing restarts series indexes at 0, which the label attach indexes below and the
-        ' mouse handlers rely on.
+        ' mouse handlers rely on; the size labels of an earlier call go with their series.
         sldData.SeriesList.Clear()
+        Me.c1Chart1.ChartLabels.LabelsCollection.Clear()
 
         'add the default slices to the pie
         'plotdata structure = 1 point, x,y location, glan(changes with ChartType)
@@ -288,6 +289,10 @@ Public Class ChartManagerCls
         Dim id As Short = 0
 
         For Each kvp In sList
+            ' id counts the series added so far, so the loop stops at MaxEntry slices.
+            If id >= MaxEntry Then
+                Exit For
+            End If
             Dim ds As ChartDataSeries = CType(sldData.SeriesList.AddNewSeries, ChartDataSeries)
             ds.PointData.Length = 1
             ' The pie sizes each slice from the Y value; X is fixed at 1. FolderSize is narrowed
@@ -323,13 +328,6 @@ Public Class ChartManagerCls
             lbl.Connected = True
             lbl.Offset = labelOffSet
             lbl.Visible = True
-
-            ' id is incremented before this check, so the loop stops only after MaxEntry + 1
-            ' series. With the default of 10 that is 11 slices, and a MaxEntry of 0 still gives
-            ' one slice.
-            If id > MaxEntry Then
-                Exit For
-            End If
             'attach the scaled data to the series along with tags, labels etc
         Next
         ' size only sums the slices actually added before the MaxEntry cutoff, so the total covers

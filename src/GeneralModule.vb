@@ -173,7 +173,7 @@ Module GeneralModule
         Next
 
         series1.ShowLabelAsValue = True
-        chartArea1.Area3DStyle.Enable3D = True
+        chartArea1.Area3DStyle.Enable3D = enable3D
         chart1.ChartAreas.Add(chartArea1)
         chart1.Series.Add(series1)
         chart1.Location = New Point(1, 2)
@@ -215,7 +215,7 @@ Module GeneralModule
             series1.Points(ind).LegendText = yVal(ind)
         Next
         series1.ShowLabelAsValue = False
-        chartArea1.Area3DStyle.Enable3D = True
+        chartArea1.Area3DStyle.Enable3D = enable3D
         chart1.ChartAreas.Add(chartArea1)
         chart1.Series.Add(series1)
         chart1.Location = New Point(1, 2)

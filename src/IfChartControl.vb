@@ -82,6 +82,8 @@ Public Class IfChartControl
                 .C1Chart1.ChartGroups(0).ChartType = Chart2DTypeEnum.HiLo
             ElseIf (ty = "candle") Then
                 .C1Chart1.ChartGroups(0).ChartType = Chart2DTypeEnum.Candle
+            ElseIf (ty = "radar") Then
+                .C1Chart1.ChartGroups(0).ChartType = Chart2DTypeEnum.Radar
             ElseIf (ty = "step") Then
                 .C1Chart1.ChartGroups(0).ChartType = Chart2DTypeEnum.Step
             End If

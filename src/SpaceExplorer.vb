@@ -66,6 +66,7 @@ Public Class SpaceExplorer
                 Me.Height = _height
                 Me.Refresh()
             End If
+            mkey.Close()
         End If
     End Sub
 
@@ -349,7 +350,7 @@ Public Class SpaceExplorer
     End Sub
     ''' <summary>
     ''' Wired to both FolderScanCompleted and FolderScanErrors. The table is read for the keys
-    ''' "error" and "sortedlist". The shared setters are used because the scan runs on aThread.
+    ''' "error", which ends here with its message, and "sortedlist". The shared setters are used because the scan runs on aThread.
     ''' </summary>
     Public Sub FolderScanCompleted(ByVal sender As Object, ByVal FolderInfo As System.Collections.Hashtable)
         setControlCursor(FolderTree, Cursors.Default)
@@ -357,6 +358,7 @@ Public Class SpaceExplorer
         If FolderInfo.ContainsKey("error") Then
             SamHistoryWiper.setControlText(LabelMsg, "Scan completed with error.")
             setControlEnable(FolderTree, True)
+            Exit Sub
         End If
         Dim n As Integer = Me.TopN
         SamHistoryWiper.setControlText(LabelMsg, "folder scan completed.")
@@ -410,12 +412,13 @@ Public Class SpaceExplorer
     End Sub
     ''' <summary>
     ''' Selects and expands the matching child of the current node, comparing the Tag in either
-    ''' form, so the tree follows the chart. The scan starts even when no child matches.
+    ''' form, so the tree follows the chart. The scan starts even when no child matches or no node
+    ''' is selected.
     ''' </summary>
     Protected Sub FolderScanRequestedEvent(ByVal sender As Object, ByVal FullPath As String)
         Dim tnode As TreeNode = FolderTree.SelectedNode
-        tnode.Expand()
-        If tnode.Nodes.Count > 0 Then
+        If Not IsNothing(tnode) Then tnode.Expand()
+        If Not IsNothing(tnode) AndAlso tnode.Nodes.Count > 0 Then
             Dim t As TreeNode = Nothing
             For Each t In tnode.Nodes
                 If TypeOf (t.Tag) Is DirectoryInfo Then

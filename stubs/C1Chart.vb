@@ -7,7 +7,7 @@ Namespace C1.Win.C1Chart
     Public Enum BorderStyleEnum : None : Solid : Dashed : [Double] : Emboss : End Enum
     Public Enum CompassEnum : North : South : East : West : End Enum
     Public Enum AlignHorzEnum : Near : Center : Far : End Enum
-    Public Enum Chart2DTypeEnum : Pie : Bar : Polar : Gantt : Histogram : HiLo : Candle : [Step] : End Enum
+    Public Enum Chart2DTypeEnum : Pie : Bar : Polar : Gantt : Histogram : HiLo : Candle : [Step] : Radar : End Enum
     Public Enum ChartRegionEnum : ChartArea : PlotArea : Legend : Header : Footer : End Enum
     Public Enum SeriesDisplayEnum : Show : Hide : End Enum
     Public Enum CoordinateFocusEnum : XandYCoord : XCoord : YCoord : End Enum
@@ -105,6 +105,10 @@ Namespace C1.Win.C1Chart
             items.Add(lbl)
             Return lbl
         End Function
+
+        Public Sub Clear()
+            items.Clear()
+        End Sub
     End Class
 
     Public Class ChartLabels

@@ -72,7 +72,8 @@ Public Class FolderChartTests
         AddHandler manager.FolderScanRequested, Sub(s As Object, p As String) requested = p
         manager.defaultInitialization("Folder Space Chart", "Series", False)
         Dim chart As C1Chart = manager.getPieChart(list, 45, True, 10, 16)
-        Assert.Equal("folder4", chart.ChartGroups(0).ChartData.SeriesList(10).Label)
+        Assert.Equal("folder5", chart.ChartGroups(0).ChartData.SeriesList(9).Label)
+        Assert.Throws(Of ArgumentOutOfRangeException)(Function() chart.ChartGroups(0).ChartData.SeriesList(10))
         Assert.Equal("/data/folder14", chart.ChartGroups(0).ChartData.SeriesList(0).Tag)
         Assert.StartsWith("Folders,Total Size: ", chart.Legend.Text)
         Dim frm As Form = showInForm(chart)
@@ -83,6 +84,10 @@ Public Class FolderChartTests
         Assert.Equal(40, chart.ChartGroups(0).ChartData.SeriesList(1).Offset)
         mouse(chart, "OnMouseDoubleClick", pointOnSlice(chart, 2), MouseButtons.Left)
         Assert.Equal("/data/folder12", requested)
+        ' A second pie on the same manager carries only its own size labels.
+        manager.getPieChart(New SortedList(Of FolderInfoCls, String) From {{New FolderInfoCls("one", "/one", 2048), "/one"}})
+        Dim labels As IList = GetType(LabelsCollection).GetField("items", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(chart.ChartLabels.LabelsCollection)
+        Assert.Equal({"2 KB"}, labels.Cast(Of C1.Win.C1Chart.Label).Select(Function(l) l.Text).ToArray)
         frm.Close()
     End Sub
 
@@ -117,6 +122,12 @@ Public Class FolderChartTests
         chart = explorer.GraphPanel.Controls(0)
         Assert.Equal(Path.Combine(scanDir, "videos", "inner"), chart.ChartGroups(0).ChartData.SeriesList(0).Tag)
         Assert.Equal({"docs", "music", "videos"}, node.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(t) t).ToArray)
+        ' After a refresh Windows leaves no node selected (Mono selects the first); a slice of the
+        ' pie still shown then scans its folder.
+        explorer.RefreshFolderTreeToolStripMenuItem.PerformClick()
+        explorer.FolderTree.SelectedNode = Nothing
+        mouse(chart, "OnMouseDoubleClick", pointOnSlice(chart, 0), MouseButtons.Left)
+        Assert.True(waitFor(Function() explorer.LabelMsg.Text = "No Subfolder to scan" AndAlso explorer.FolderTree.Enabled))
         frm.Close()
     End Sub
 End Class
@@ -138,6 +149,10 @@ Public Class SpaceExplorerTests
         Assert.True(waitFor(Function() explorer.FolderTree.Enabled))
         Dim chart As C1Chart = explorer.GraphPanel.Controls(0)
         Assert.Equal(Path.Combine(root, "one"), chart.ChartGroups(0).ChartData.SeriesList(0).Tag)
+        explorer.StartFolderScan(Path.Combine(root, "gone"))
+        Assert.True(waitFor(Function() explorer.FolderTree.Enabled))
+        waitFor(Function() False, 1)
+        Assert.Equal("Scan completed with error.", explorer.LabelMsg.Text)
         Dim closed As Boolean = False
         AddHandler explorer.closing, Sub(s As Object, e As Object) closed = True
         explorer.tExit.PerformClick()
@@ -156,7 +171,7 @@ Public Class ChartControlTests
         ctl.ComboBox1.Text = "BAR"
         Assert.Equal(Chart2DTypeEnum.Bar, ctl.C1Chart1.ChartGroups(0).ChartType)
         ctl.ComboBox1.Text = "radar"
-        Assert.Equal(Chart2DTypeEnum.Bar, ctl.C1Chart1.ChartGroups(0).ChartType)
+        Assert.Equal(Chart2DTypeEnum.Radar, ctl.C1Chart1.ChartGroups(0).ChartType)
         ctl.ChkShowLegend.Checked = False
         Assert.False(ctl.C1Chart1.Legend.Visible)
         frm.Close()
