@@ -39,13 +39,12 @@ Public Class CtlListview
 
 #End Region
     ''' <summary>
-    ''' The handle is also destroyed when the control recreates it, so the items are cleared then
-    ''' too, not only on close.
+    ''' The items are cleared when the handle goes for good, not when the control recreates it.
     ''' </summary>
     Protected Overrides Sub OnHandleDestroyed(ByVal e As EventArgs)
         ' Every exception is discarded, and if Clear throws, the base handler is skipped.
         Try
-            If Items.Count > 0 Then
+            If Items.Count > 0 And Not RecreatingHandle Then
                 Items.Clear()
             End If
 

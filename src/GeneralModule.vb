@@ -19,17 +19,16 @@ Module GeneralModule
         Dim fLen As Integer = Len(fileName)
 
         Dim lastIndex As Integer = fileName.LastIndexOf("\")
-        Dim frontslash As Integer = fileName.IndexOf("/")
+        Dim frontslash As Integer = fileName.IndexOf(" /")
 
         ' Any exception here is swallowed and fileName keeps its last assigned value.
         Try
-            ' A slash at index 0 or 1 is not treated as a switch, so such a string goes to the
-            ' extension search instead.
+            ' A switch is a slash after a space; a slash inside the path, or one right after the
+            ' file name, leaves the string to the extension search instead.
             If frontslash > 1 Then
-                ' Cuts at the first forward slash, where the switches start, and also drops the
-                ' character before it. For "app.exe /s /q" the slash is at 8, so Substring(0, 7)
-                ' gives "app.exe".
-                fileName = fileName.Substring(0, frontslash - 1)
+                ' Cuts at the first switch. For "app.exe /s /q" the space is at 7, so
+                ' Substring(0, 7) gives "app.exe".
+                fileName = fileName.Substring(0, frontslash)
             Else
 
                 frontslash = getExtensionIndex(fileName)

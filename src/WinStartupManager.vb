@@ -81,8 +81,8 @@ Partial Public Class WinStartupManager
 
             getStartupFolderInfo(startupFolder)
 
-            'check for startup userFolder
-            startupFolder = startupFolder.Replace(Environment.UserName, "All users")
+            'check for the all users startup folder
+            startupFolder = Environment.GetFolderPath(Environment.SpecialFolder.CommonStartup)
 
             getStartupFolderInfo(startupFolder)
 
@@ -132,7 +132,8 @@ Partial Public Class WinStartupManager
                     Case "startup folder"
                         setStartupFolderLink(actionType, singleitem)
                     Case "win.ini"
-                        removeFromWinIni(singleitem.Text, singleitem)
+                        ' win.ini rows can only be removed.
+                        If actionType = statusType.remove Then removeFromWinIni(singleitem.Text, singleitem)
                 End Select
 
                 ' Only registry rows get here. Startup folder and win.ini rows leave runKey as
@@ -176,6 +177,7 @@ Partial Public Class WinStartupManager
                                 singleitem.SubItems(3).Text = "Re-enabled"
                             End If
                     End Select
+                    runKey.Close()
                 End If
 
             Next
@@ -209,9 +211,8 @@ Partial Public Class WinStartupManager
     End Function
 
     ''' <summary>
-    ''' Looks in the "load" key first, then "run". Only the first key that contains the text is
-    ''' rewritten. Replace removes every occurrence of the text and leaves the surrounding
-    ''' separators in place.
+    ''' Looks in the "load" key first, then "run". Only the first key that lists the entry is
+    ''' rewritten, without it; the entries are the space-separated words that the list shows.
     ''' </summary>
     Public Function removeFromWinIni(ByVal what As String, ByVal lItem As ListViewItem) As Boolean
         Dim winIniPath As String = Environment.GetEnvironmentVariable("windir") + "\" + "win.ini"
@@ -223,8 +224,9 @@ Partial Public Class WinStartupManager
             Dim load As String = .ReadString("windows", "load", "")
             If load <> "" Then
                 'remove what from load
-                If InStr(load, what) > 0 Then
-                    load = load.Replace(what, "")
+                Dim entries As New List(Of String)(Split(load))
+                If entries.RemoveAll(Function(x) x = what) > 0 Then
+                    load = Join(entries.ToArray, " ")
                     .Write("windows", "load", load)
                     Me.ctlWSMListView.Items.Remove(lItem)
                     Return True
@@ -234,8 +236,9 @@ Partial Public Class WinStartupManager
             Dim run As String = .ReadString("windows", "run", "")
             If run <> "" Then
                 'remove what from run
-                If InStr(run, what) > 0 Then
-                    run = run.Replace(what, "")
+                Dim entries As New List(Of String)(Split(run))
+                If entries.RemoveAll(Function(x) x = what) > 0 Then
+                    run = Join(entries.ToArray, " ")
                     .Write("windows", "run", run)
                     Me.ctlWSMListView.Items.Remove(lItem)
                     Return True
@@ -335,7 +338,12 @@ Partial Public Class WinStartupManager
             Dim Status As String = ""
 
             For Each Name In ValueNames
-                Data = rg.GetValue(Name, "")
+                ' A value that can't be read as text is skipped, and the rest are still listed.
+                Try
+                    Data = rg.GetValue(Name, "")
+                Catch ex As Exception
+                    Continue For
+                End Try
                 If Data <> "" Then
                     'check if it starts with ";". if yes then the item has been disabled
                     If Data.StartsWith(";") Then
@@ -378,12 +386,8 @@ Partial Public Class WinStartupManager
                     'Since disabling item from startup in startup folder in removing the _disabled from the filename
                     'therefore we have to strip Startup expand to _disabled
 
-                    Dim pos1 As Integer = filepath.LastIndexOf("\") + 2
-                    ' pos1 is the 1-based start of the file name as Mid expects, for example
-                    ' "C:\S\a.lnk" gives 5 + 1 = 6. pos2 is passed as a length and comes from
-                    ' the first "." anywhere in the full path.
-                    Dim pos2 As Integer = filepath.IndexOf(".") - 4
-                    Dim valueName As String = Mid(filepath, pos1, pos2)
+                    ' The file name without its extension, for example "a" for "C:\S\a.lnk".
+                    Dim valueName As String = Path.GetFileNameWithoutExtension(filepath)
                     If Not valueName.EndsWith("_disabled") Then
                         'add the startup file to the list
                         AddNameValuePair(valueName, "Startup folder", filepath, statusType.startup)
