@@ -43,6 +43,9 @@ Imports System.IO
                                 PathList.Add(drvStr)
                             End If
                         Next
+                    Else
+                        ' Any other entry is taken as a list of one.
+                        setFolderList(sFolder)
                     End If
                 Next
             Else

@@ -221,11 +221,11 @@ Partial Public Class ctlWasteConfigInput
         ' is not among the defaults, so it can only come from a caller-supplied list.
         If chkIncludeSubFolders.Checked = True And CmbFilters.Text = "*.*" Then
             ' Keeps the first three characters of windir as the system drive root, e.g.
-            ' "C:\Windows" becomes "C:\". Both checks are exact, case-sensitive matches against
-            ' the link text.
+            ' "C:\Windows" becomes "C:\". Both checks match the link text without regard to
+            ' letter case, as Windows paths do.
             Dim windrv As String = Environment.GetEnvironmentVariable("windir").Substring(0, 3)
             Dim S As IO.StringWriter
-            If LnkFolder.Text = windrv Then
+            If String.Equals(LnkFolder.Text, windrv, StringComparison.OrdinalIgnoreCase) Then
                 S = New IO.StringWriter
                 S.WriteLine("This operation is not permitted!")
                 S.WriteLine("Doing so is equivalent to asking to delete everything on your System Drive")
@@ -238,7 +238,7 @@ Partial Public Class ctlWasteConfigInput
             End If
 
             windrv = Environment.GetEnvironmentVariable("windir")
-            If LnkFolder.Text = windrv Then
+            If String.Equals(LnkFolder.Text, windrv, StringComparison.OrdinalIgnoreCase) Then
                 S = New IO.StringWriter
                 S.WriteLine("This operation is not permitted!")
                 S.WriteLine("Doing so is equivalent to asking to delete everything in your Windows Folders")

@@ -416,7 +416,8 @@ Public Class ctlWasteFolder
                         ''' add to list to report back to parent
                         Dim cud As CleanupDataSpec = convertWasteItemToCleanUpItem(w)
                         If Not IsNothing(cud) Then
-                            _htTobeDeleted.Add(w.title, cud)
+                            ' Entries that share a title share one key, as they share one node.
+                            _htTobeDeleted(w.title) = cud
                         End If
                     End If
                 End If

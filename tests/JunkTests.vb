@@ -106,6 +106,26 @@ Public Class JunkItemTests
         Assert.Equal("/tmp/junk", spec.PathList(0))
         Assert.Equal(TimeSpan.FromDays(3), spec.FileTimeStamp)
         Assert.True(spec.useShredder)
+
+        ' The Windows folder in other letter case, with subfolders and *.*, is refused.
+        Dim windir As String = Path.Combine(newFolder(), "Windows")
+        Environment.SetEnvironmentVariable("windir", windir)
+        Dim risky As New ctlWasteConfigInput(New List(Of String) From {"*.*", "*.log"})
+        frm = showInForm(risky)
+        risky.LnkFolder.Text = windir.ToUpper
+        risky.CmbFilters.Text = "*.*"
+        answerDialog(DialogResult.OK)
+        risky.chkIncludeSubFolders.Checked = True
+        Assert.Equal("*.log", risky.CmbFilters.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AFolderListKeepsEveryEntry()
+        Environment.SetEnvironmentVariable("JUNKDIR", "/data/junk")
+        Dim spec As New CleanupDataSpec
+        spec.setFolderList("/var/tmp|%JUNKDIR%")
+        Assert.Equal({"/var/tmp", "/data/junk"}, spec.PathList.ToArray)
     End Sub
 
     <Fact>
@@ -113,15 +133,19 @@ Public Class JunkItemTests
         freshProgram()
         showInForm(New ctlWasteFolder).Close()
         Dim ini As IniReader = addJunkItems()
+        ini.Write("id3", "Title", "Temp files")
         Dim junk As New ctlWasteFolder
         Dim frm As Form = showInForm(junk)
         Dim dispatched As Hashtable = Nothing
         AddHandler junk.DataDispatched, Sub(s As Object, e As Object) dispatched = e
-        junk.CtlListview1.Items(0).Selected = True
+        For Each item As ListViewItem In junk.CtlListview1.Items
+            item.Selected = item.Text = "Temp files"
+        Next
         junk.tlbRemoveFolder.PerformClick()
         Assert.Equal("remove", dispatched("actionid"))
         Assert.True(dispatched.ContainsKey("Temp files"))
         Assert.Equal(New Object() {"Filters", "id2"}, ini.GetSectionNames.ToArray)
+        Assert.Equal({"Old logs"}, junk.CtlListview1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray)
         frm.Close()
     End Sub
 
