@@ -10,7 +10,7 @@ Public Class ctlProfileEditor
     Dim Title As String = "Profile Editor"
     Dim profile As ProfileStruct
     Dim nProfileName As String = ""
-    Dim profileTable As Hashtable
+    Dim profileTable As New Hashtable
     Sub New()
 
 
@@ -74,11 +74,13 @@ Public Class ctlProfileEditor
             CurrentProfile.useShreder = ChkShredder.Checked
             Me.Cursor = Cursors.AppStarting
             Try
-                ' The sync uses the profile last set or selected, not the CurrentProfile just
-                ' built. Any error it throws is swallowed, so the cursor is always reset and the
-                ' Apply events still fire.
-                fMainForm.synchCleanTaskTree(profile.profilePath, profile.profileName)
+                ' The sync writes the tree into the CurrentProfile just built. An error it throws
+                ' is shown, and Apply then ends without its events.
+                fMainForm.synchCleanTaskTree(CurrentProfile.profilePath, CurrentProfile.profileName)
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
+                MsgBox("An error occured while applying profile " & vbLf & ex.Message)
+                Exit Sub
             End Try
             Me.Cursor = Cursors.Default
            
@@ -137,8 +139,8 @@ Public Class ctlProfileEditor
                                 Ercount += 1
                             End If
                         Next
-                        Params.Add(Ercount)
                     End If
+                    Params.Add(Ercount)
 
                     prof.TimeInterval = ini2.ReadInteger(sectionnm, "TimeInterval", 30)
                     prof.Timetype = ini2.ReadString(sectionnm, "TimeType", "Minutes")
@@ -204,10 +206,9 @@ Public Class ctlProfileEditor
                 lvItem.UseItemStyleForSubItems = True
                 lvItem.ForeColor = Color.Red
             End If
-            For Each s As String In ar
-                If s <> tx Then
-                    lvItem.SubItems.Add(s)
-                End If
+            ' Every value after the name is a column, even one equal to the name.
+            For Each s As String In ar.GetRange(1, ar.Count - 1)
+                lvItem.SubItems.Add(s)
             Next
             ListView1.Items.Add(lvItem)
         End If
@@ -222,10 +223,9 @@ Public Class ctlProfileEditor
                 lvItem.UseItemStyleForSubItems = True
                 lvItem.ForeColor = aColor
             End If
-            For Each s As String In ar
-                If s <> tx Then
-                    lvItem.SubItems.Add(s)
-                End If
+            ' Every value after the name is a column, even one equal to the name.
+            For Each s As String In ar.GetRange(1, ar.Count - 1)
+                lvItem.SubItems.Add(s)
             Next
             ListView1.Items.Add(lvItem)
         End If
@@ -258,8 +258,7 @@ Public Class ctlProfileEditor
         End If
         Dim np As New ProfileStruct(dn)
         np.isNewProfile = True
-        ' When no profile files were loaded, profileTable is Nothing and the duplicate check is
-        ' skipped.
+        ' profileTable holds the profiles loaded, none when no profile files were found.
         If Not IsNothing(profileTable) Then
             If profileTable.ContainsKey(dn) Then
                 MsgBox("Profile name already exist, please choose another.")
@@ -269,10 +268,18 @@ Public Class ctlProfileEditor
             End If
         End If
         ' After the first attempt there are at most two more prompts, and the loop stops on the
-        ' first non-empty validated name.
+        ' first non-empty validated name that no profile has; that name is the new profile.
         Do Until ntry >= 2 Or dn <> ""
             dn = InputBox("Please enter new profile name", "Add Profile")
             dn = SamHistoryWiper.GetnValidateProfileName(dn)
+            If profileTable.ContainsKey(dn) Then
+                MsgBox("Profile name already exist, please choose another.")
+                dn = ""
+            ElseIf dn <> "" Then
+                np = New ProfileStruct(dn)
+                np.isNewProfile = True
+                profileTable.Add(dn, np)
+            End If
             ntry += 1
         Loop
 
@@ -385,6 +392,10 @@ proceed:
         Do Until ntry >= 2 Or nPrName <> ""
             nPrName = InputBox("Please enter new profile name", "Rename Profile", "Profile name")
             nPrName = SamHistoryWiper.GetnValidateProfileName(nPrName)
+            If profileTable.ContainsKey(nPrName) Then
+                MsgBox("New name is already on the profile list, please choose another")
+                nPrName = ""
+            End If
             ntry += 1
         Loop
         If nPrName = "" Then Exit Sub

@@ -114,4 +114,45 @@ Public Class ProfileTests
         Assert.Equal(New Object() {"Home"}, copied.GetSectionNames.ToArray)
         Assert.Equal("Days", copied.ReadString("Home", "TimeType"))
     End Sub
+
+    <Fact>
+    Public Sub AddAndRenameAskAgainForATakenNameAndTheNewNameIsTheProfile()
+        freshProgram()
+        Call New IniReader(SamHistoryWiper.CurrentProfile.profilePath).Write("Default", "Temp files", "True")
+        Dim editor As New ctlProfileEditor
+        editor.setProfilePath(SamHistoryWiper.CurrentProfile)
+        Dim frm As Form = showInForm(editor)
+        answerDialogs("Default", "", "Home", "")
+        editor.TlbAdd.PerformClick()
+        Assert.Equal(New Object() {"Default"}, New IniReader(SamHistoryWiper.CurrentProfile.profilePath).GetSectionNames.ToArray)
+        Assert.True(New IniReader(New ProfileStruct("Home").profilePath).ReadBoolean("Home", "Temp files"))
+        Assert.Equal("1", row(editor, "Home")(1))
+        ' The new name stands in the profile list, so Delete finds its file.
+        selectRow(editor, "Home")
+        answerDialogs("")
+        editor.TblDelete.PerformClick()
+        Assert.False(File.Exists(New ProfileStruct("Home").profilePath))
+
+        Call New IniReader(New ProfileStruct("Work").profilePath).Write("Work", "Temp files", "False")
+        frm.Close()
+        editor = New ctlProfileEditor
+        editor.setProfilePath(SamHistoryWiper.CurrentProfile)
+        frm = showInForm(editor)
+        selectRow(editor, "Work")
+        answerDialogs("Default", "", "Default", "", "Office")
+        editor.TlbRename.PerformClick()
+        Assert.Equal("Profile renamed", row(editor, "Office")(4))
+        Assert.True(File.Exists(SamHistoryWiper.CurrentProfile.profilePath))
+        frm.Close()
+
+        ' With no profile file at all, Delete says there is only one profile.
+        File.Delete(New ProfileStruct("Office").profilePath)
+        File.Delete(SamHistoryWiper.CurrentProfile.profilePath)
+        editor = New ctlProfileEditor
+        editor.setProfilePath(SamHistoryWiper.CurrentProfile)
+        frm = showInForm(editor)
+        answerDialogs("")
+        editor.TblDelete.PerformClick()
+        frm.Close()
+    End Sub
 End Class

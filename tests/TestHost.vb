@@ -104,6 +104,29 @@ Public Module TestHost
     End Sub
 
     ''' <summary>
+    ''' Answers the next modal dialogs one after the other with OK, typing the given texts in turn.
+    ''' </summary>
+    Public Sub answerDialogs(ByVal ParamArray texts() As String)
+        Dim answers As New Queue(Of String)(texts)
+        Dim last As Form = Nothing
+        Dim until As Date = Now.AddSeconds(10)
+        Dim timer As New Timer With {.Interval = 50}
+        AddHandler timer.Tick, Sub()
+                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal AndAlso f IsNot last)
+                                   If Not IsNothing(dialog) Then
+                                       last = dialog
+                                       Dim text As String = answers.Dequeue()
+                                       For Each box As TextBox In dialog.Controls.OfType(Of TextBox)()
+                                           box.Text = text
+                                       Next
+                                       dialog.DialogResult = DialogResult.OK
+                                   End If
+                                   If answers.Count = 0 Or Now > until Then timer.Dispose()
+                               End Sub
+        timer.Start()
+    End Sub
+
+    ''' <summary>
     ''' The main window as Main creates it, shown.
     ''' </summary>
     Public Function showMainWindow() As frmMain
