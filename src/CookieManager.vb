@@ -157,18 +157,20 @@ Public Class CookieManager
             as1.Add(s)
         Next
         s = ""
+        Dim deleted As Integer = 0
         For Each s In as1
             Try
-                ' Each entry is treated as a file path. A failed delete is logged and the entry
-                ' stays in the list.
+                ' Each entry is treated as a file path. A failed delete is logged, the entry
+                ' stays in the list and is not counted.
                 IO.File.Delete(s)
                 list1.Items.Remove(s)
+                deleted += 1
             Catch ex As Exception
                 SamHistoryWiper.logDebug.WriteLine(ex.ToString)
             End Try
         Next
         list1.Refresh()
-        LblMsg.Text = as1.Count & " cookies were successfully manually deleted..."
+        LblMsg.Text = deleted & " cookies were successfully manually deleted..."
         as1.Clear()
         as1 = Nothing
     End Sub
@@ -267,10 +269,9 @@ Public Class CookieManager
     End Sub
 
     Protected Function askToCleanIndex() As Boolean
-        ' ok starts True, so the result is False only when a NullReferenceException is caught. A
-        ' cookie list with no index.dat entry still returns True. Only the first path ending in
-        ' index.dat is scheduled.
-        Dim ok As Boolean = True, cookiesList() As String, cw As clsWiper, Sres As String
+        ' The result is True only when an index.dat entry was scheduled. Only the first path
+        ' ending in index.dat is scheduled.
+        Dim ok As Boolean = False, cookiesList() As String, cw As clsWiper, Sres As String
         Try
             cw = New clsWiper
             cookiesList = cw.getCookies(True)

@@ -9,6 +9,9 @@ Public Class CookieTests
         Public Sub deleteChecked()
             deleteSelectedCookies(chkCookiesList)
         End Sub
+        Public Function cleanIndex() As Boolean
+            Return askToCleanIndex()
+        End Function
     End Class
 
     Private Function cookieFolder() As String
@@ -95,6 +98,10 @@ Public Class CookieTests
 
         clickToolBar(cookies.ToolBar1, "Clean Index.dat")
         Assert.Equal("Obvazo Gold Service not installed, can not schedule cleaning.", cookies.LblMsg.Text)
+        ' The index is scheduled only when the cookie folder holds one.
+        Assert.True(cookies.cleanIndex())
+        File.Delete(Path.Combine(dir, "index.dat"))
+        Assert.False(cookies.cleanIndex())
         frm.Close()
     End Sub
 End Class
