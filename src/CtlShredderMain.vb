@@ -14,8 +14,8 @@ Public Class CtlShredderMain
     ''' </summary>
     Dim shredder As clsSureEraser
     ''' <summary>
-    ''' Pass count handed to setEraserRepetition. It starts at 1 and handleItemClicked raises it to
-    ''' 3.
+    ''' Pass count handed to setEraserRepetition before each run. It starts at 1; handleItemClicked
+    ''' sets it to the track bar's count while the multi-pass option is on, and back to 1 when off.
     ''' </summary>
     Dim eRep As Int16 = 1
     ''' <summary>
@@ -77,7 +77,7 @@ Public Class CtlShredderMain
         shredder = Nothing
 
         ' Raises close, then hide, then closing. Dropping the shredder first means the next run
-        ' builds a new one with the current eRep.
+        ' builds a new one.
         RaiseEvent eventOccured(Me, "close")
         RaiseEvent eventHideToOccured(Me, Nothing)
         RaiseEvent closing(Me, Nothing)
@@ -134,8 +134,10 @@ Public Class CtlShredderMain
         Me.FolderBrowserDialog1.RootFolder = Me.FolderBrowserDialog1.RootFolder.MyComputer
 
         If Me.FolderBrowserDialog1.ShowDialog = DialogResult.OK Then
-            ' Only an exact, case-sensitive match of the selected path against lstExcl is refused.
-            If lstExcl.Contains(Me.FolderBrowserDialog1.SelectedPath) Then
+            ' A protected folder is refused in any letter case, and so is any folder inside one but
+            ' the drive root, which holds every folder of the drive.
+            Dim sel As String = Me.FolderBrowserDialog1.SelectedPath
+            If lstExcl.Exists(Function(x) String.Equals(x, sel, StringComparison.OrdinalIgnoreCase) OrElse (Len(x) > 3 AndAlso sel.StartsWith(x & IO.Path.DirectorySeparatorChar, StringComparison.OrdinalIgnoreCase))) Then
                 MsgBox("It is not permitted to Shred content of Special Folders.", MsgBoxStyle.Critical, "Invalid Folders")
             Else
                 ' Unlike addFiles, the same folder can be added more than once.
@@ -153,14 +155,12 @@ Public Class CtlShredderMain
             Dim sfile As String = Nothing
             Try
                 If IsNothing(shredder) Then
-                    ' setEraserRepetition is only called here, when the instance is created. A
-                    ' later change to eRep reaches the shredder only after ButClose_Click has
-                    ' reset it to Nothing.
                     shredder = New clsSureEraser(SamHistoryWiper.logDebug)
-                    shredder.setEraserRepetition(eRep)
                     AddHandler shredder.WipeSuccessfullEvent, AddressOf WipeSuccessfullEvent
                     AddHandler shredder.WipeErrorEvent, AddressOf WipeErrorEvent
                 End If
+                ' Every run takes the pass count chosen last.
+                shredder.setEraserRepetition(eRep)
                 ' Counts checked items only. The guard above tests only that the list is not
                 ' empty.
                 Dim cnt As Integer = Me.ChkFileList.CheckedItems.Count
@@ -186,31 +186,38 @@ Public Class CtlShredderMain
                 mlabel.Refresh()
 
                 ' proceed with the deletion
+                Dim failed As Integer = 0
                 For Each sfile In Me.ChkFileList.CheckedItems
 
                     Try
-                        ' Missing paths are skipped, and a failing file is swallowed so the rest
+                        ' Missing paths are skipped, and a failing file is counted so the rest
                         ' still run. The bar steps either way.
                         If System.IO.File.Exists(sfile) Then
                             shredder.Wipe(sfile, False)
 
-                            ' Paths are recorded only when lstTmp already exists. wipeFolders
-                            ' creates it whenever the folder list has items, and so does
-                            ' WipeSuccessfullEvent.
-                            If Not IsNothing(lstTmp) Then
+                            ' Paths are recorded only when lstTmp already exists and the file is
+                            ' gone. wipeFolders creates it whenever the folder list has items, and
+                            ' so does WipeSuccessfullEvent.
+                            If Not IsNothing(lstTmp) And Not System.IO.File.Exists(sfile) Then
                                 If Not lstTmp.Contains(sfile) Then lstTmp.Add(sfile)
                             End If
                         End If
                     Catch ex As Exception
                     End Try
+                    If System.IO.File.Exists(sfile) Then failed += 1
                     bar.PerformStep()
 
                 Next
 
                 bar.Value = cnt
-                mlabel.Text = "Done with File shredding."
+                If failed = 0 Then
+                    mlabel.Text = "Done with File shredding."
+                Else
+                    mlabel.Text = failed & " file(s) could not be shredded."
+                End If
 
             Catch ex As Exception
+                LblMsg.Text = "Shredding failed: " & ex.Message
             End Try
         End If
     End Sub
@@ -293,12 +300,13 @@ Public Class CtlShredderMain
     ''' <remarks></remarks>
     Protected Sub handleItemClicked(ByVal sender As Object, ByVal ht As System.Collections.Hashtable)
 
-        ' eRep becomes 3 when the option box is checked. It is not set back to 1 here, and the
-        ' track bar value is not read.
+        ' eRep takes the track bar's pass count while the option box is checked, and 1 otherwise.
         If Not IsNothing(sender) AndAlso TypeOf sender Is ctlShreddrerPanel Then
             Dim ct As ctlShreddrerPanel = sender
             If ct.ChkTurnOn.Checked Then
-                eRep = 3
+                eRep = ct.TrackBar1.Value
+            Else
+                eRep = 1
             End If
         End If
     End Sub
@@ -392,10 +400,10 @@ Public Class CtlShredderMain
             Try
                 If IsNothing(shredder) Then
                     shredder = New clsSureEraser(SamHistoryWiper.logDebug)
-                    shredder.setEraserRepetition(eRep)
                     AddHandler shredder.WipeSuccessfullEvent, AddressOf WipeSuccessfullEvent
                     AddHandler shredder.WipeErrorEvent, AddressOf WipeErrorEvent
                 End If
+                shredder.setEraserRepetition(eRep)
                 Dim cnt As Integer = Me.chkFolderList.CheckedItems.Count
 
                 Me.PanelBottom.Controls.Clear()
@@ -416,6 +424,7 @@ Public Class CtlShredderMain
                 mlabel.Text = "Shredding Folders: "
 
                 If IsNothing(lstTmp) Then lstTmp = New List(Of String)
+                Dim failed As Integer = 0
                 For Each sfile In Me.chkFolderList.CheckedItems
                     Try
 
@@ -430,15 +439,18 @@ Public Class CtlShredderMain
                                     Try
                                         shredder.Wipe(str, False)
                                     Catch ex As Exception
-                                        ' here we do not deal with files that were not deleted.
                                     End Try
                                 Next
                             End If
 
                             bar.PerformStep()
-                            ' The folder is recorded even when some of its files failed. It is
-                            ' therefore removed from the list afterwards.
-                            lstTmp.Add(sfile)
+                            ' The folder is recorded, and so removed from the list afterwards,
+                            ' only when none of its files is left.
+                            If IO.Directory.GetFiles(sfile).Length = 0 Then
+                                lstTmp.Add(sfile)
+                            Else
+                                failed += 1
+                            End If
                         End If
 
                     Catch ex As Exception
@@ -447,7 +459,11 @@ Public Class CtlShredderMain
 
                 ' The bar steps only for folders that exist, so it is forced to full here.
                 bar.Value = cnt
-                mlabel.Text = "Done with shredding folders"
+                If failed = 0 Then
+                    mlabel.Text = "Done with shredding folders"
+                Else
+                    mlabel.Text = failed & " folder(s) kept files that could not be shredded."
+                End If
 
 
             Catch ex As Exception

@@ -104,7 +104,7 @@ Public Class formSplash
             logDebug.WriteLine("in formSplash oneline store: " & ex.ToString)
             Dim str As String = "There was an error starting your browser to redirect to our online Store" & vbCrLf
             str = str & "Please use your browser and type this URL to go to our main site " & vbCrLf
-            str = str & "http://www.alsarix.com/support.aspx"
+            str = str & "http://www.alsarix.com/support.aspx" & vbCrLf
             str = str & "Thank you!"
             MsgBox(str, MsgBoxStyle.Critical, "Error starting web browser")
 

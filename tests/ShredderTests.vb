@@ -8,6 +8,12 @@ Public Class ShredderTests
             wipeFolders()
             wipeFiles()
         End Sub
+        Public Sub shredFolders()
+            wipeFolders()
+        End Sub
+        Public Sub addFolder()
+            addFolders()
+        End Sub
     End Class
 
     <Fact>
@@ -33,6 +39,30 @@ Public Class ShredderTests
         Assert.False(File.Exists(Path.Combine(folder, "a.bin")))
         Assert.True(File.Exists(Path.Combine(folder, "sub", "deeper.bin")))
         Assert.Contains("in 1 passes", File.ReadAllText(Path.Combine(dir, "debug.log")))
+
+        ' A folder whose file can't be shredded is reported.
+        Dim locked As String = Path.Combine(folder, "locked.bin")
+        writeFile(locked, 10)
+        Using hold As New FileStream(locked, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            shredder.shredFolders()
+        End Using
+        Assert.True(File.Exists(locked))
+        Assert.Equal("1 folder(s) kept files that could not be shredded.", shredder.PanelBottom.Controls.OfType(Of Label).Single.Text)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AFolderInsideTheWindowsFolderIsRefused()
+        freshProgram()
+        Dim windir As String = Path.Combine(newFolder(), "Windows")
+        Directory.CreateDirectory(Path.Combine(windir, "System32"))
+        Environment.SetEnvironmentVariable("windir", windir)
+        Dim shredder As New Shredder
+        Dim frm As Form = showInForm(shredder)
+        shredder.FolderBrowserDialog1.SelectedPath = Path.Combine(windir, "System32")
+        answerDialogs("", "")
+        shredder.addFolder()
+        Assert.Empty(shredder.chkFolderList.Items)
         frm.Close()
     End Sub
 
@@ -41,6 +71,10 @@ Public Class ShredderTests
         Dim dir As String = freshProgram()
         Dim shredder As New Shredder
         Dim frm As Form = showInForm(shredder)
+        Dim first As String = Path.Combine(newFolder(), "first.txt")
+        writeFile(first, 10)
+        shredder.ChkFileList.Items.Add(first, True)
+        shredder.shred()
         shredder.ButShredOpt.PerformClick()
         Dim popup As frmPopup = Application.OpenForms.OfType(Of frmPopup).Last
         Assert.True(popup.Bottom <= shredder.PanelButtons.RectangleToScreen(shredder.ButShredOpt.Bounds).Top)
