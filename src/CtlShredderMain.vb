@@ -195,16 +195,18 @@ Public Class CtlShredderMain
                         If System.IO.File.Exists(sfile) Then
                             shredder.Wipe(sfile, False)
 
-                            ' Paths are recorded only when lstTmp already exists and the file is
-                            ' gone. wipeFolders creates it whenever the folder list has items, and
-                            ' so does WipeSuccessfullEvent.
-                            If Not IsNothing(lstTmp) And Not System.IO.File.Exists(sfile) Then
+                            ' A file still there is counted. A file gone is recorded only when
+                            ' lstTmp already exists; wipeFolders creates it whenever the folder
+                            ' list has items, and so does WipeSuccessfullEvent.
+                            If System.IO.File.Exists(sfile) Then
+                                failed += 1
+                            ElseIf Not IsNothing(lstTmp) Then
                                 If Not lstTmp.Contains(sfile) Then lstTmp.Add(sfile)
                             End If
                         End If
                     Catch ex As Exception
+                        If System.IO.File.Exists(sfile) Then failed += 1
                     End Try
-                    If System.IO.File.Exists(sfile) Then failed += 1
                     bar.PerformStep()
 
                 Next

@@ -122,14 +122,14 @@ Public Class ProfileTests
         Dim editor As New ctlProfileEditor
         editor.setProfilePath(SamHistoryWiper.CurrentProfile)
         Dim frm As Form = showInForm(editor)
-        answerDialogs("Default", "", "Home", "")
+        answerDialogs(DialogResult.OK, "Default", "", "Home", "")
         editor.TlbAdd.PerformClick()
         Assert.Equal(New Object() {"Default"}, New IniReader(SamHistoryWiper.CurrentProfile.profilePath).GetSectionNames.ToArray)
         Assert.True(New IniReader(New ProfileStruct("Home").profilePath).ReadBoolean("Home", "Temp files"))
         Assert.Equal("1", row(editor, "Home")(1))
         ' The new name stands in the profile list, so Delete finds its file.
         selectRow(editor, "Home")
-        answerDialogs("")
+        answerDialog(DialogResult.OK)
         editor.TblDelete.PerformClick()
         Assert.False(File.Exists(New ProfileStruct("Home").profilePath))
 
@@ -139,7 +139,7 @@ Public Class ProfileTests
         editor.setProfilePath(SamHistoryWiper.CurrentProfile)
         frm = showInForm(editor)
         selectRow(editor, "Work")
-        answerDialogs("Default", "", "Default", "", "Office")
+        answerDialogs(DialogResult.OK, "Default", "", "Default", "", "Office")
         editor.TlbRename.PerformClick()
         Assert.Equal("Profile renamed", row(editor, "Office")(4))
         Assert.True(File.Exists(SamHistoryWiper.CurrentProfile.profilePath))
@@ -151,7 +151,7 @@ Public Class ProfileTests
         editor = New ctlProfileEditor
         editor.setProfilePath(SamHistoryWiper.CurrentProfile)
         frm = showInForm(editor)
-        answerDialogs("")
+        answerDialog(DialogResult.OK)
         editor.TblDelete.PerformClick()
         frm.Close()
     End Sub

@@ -60,7 +60,7 @@ Public Class ShredderTests
         Dim shredder As New Shredder
         Dim frm As Form = showInForm(shredder)
         shredder.FolderBrowserDialog1.SelectedPath = Path.Combine(windir, "System32")
-        answerDialogs("", "")
+        answerDialogs(DialogResult.OK, "", "")
         shredder.addFolder()
         Assert.Empty(shredder.chkFolderList.Items)
         frm.Close()

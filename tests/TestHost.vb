@@ -88,25 +88,14 @@ Public Module TestHost
     ''' just before the click that opens the dialog, so that the run never waits on one.
     ''' </summary>
     Public Sub answerDialog(ByVal result As DialogResult, Optional ByVal text As String = "")
-        Dim until As Date = Now.AddSeconds(10)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
-                                   If IsNothing(dialog) And Now < until Then Return
-                                   timer.Dispose()
-                                   If IsNothing(dialog) Then Return
-                                   For Each box As TextBox In dialog.Controls.OfType(Of TextBox)()
-                                       box.Text = text
-                                   Next
-                                   dialog.DialogResult = result
-                               End Sub
-        timer.Start()
+        answerDialogs(result, text)
     End Sub
 
     ''' <summary>
-    ''' Answers the next modal dialogs one after the other with OK, typing the given texts in turn.
+    ''' Answers the next modal dialogs one after the other with the result, typing the given texts
+    ''' in turn; it gives up ten seconds after the call.
     ''' </summary>
-    Public Sub answerDialogs(ByVal ParamArray texts() As String)
+    Public Sub answerDialogs(ByVal result As DialogResult, ByVal ParamArray texts() As String)
         Dim answers As New Queue(Of String)(texts)
         Dim last As Form = Nothing
         Dim until As Date = Now.AddSeconds(10)
@@ -119,7 +108,7 @@ Public Module TestHost
                                        For Each box As TextBox In dialog.Controls.OfType(Of TextBox)()
                                            box.Text = text
                                        Next
-                                       dialog.DialogResult = DialogResult.OK
+                                       dialog.DialogResult = result
                                    End If
                                    If answers.Count = 0 Or Now > until Then timer.Dispose()
                                End Sub
