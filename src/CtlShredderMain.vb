@@ -131,7 +131,7 @@ Public Class CtlShredderMain
     Protected Sub addFolders()
         Dim sfile As String = Nothing
         Me.FolderBrowserDialog1.Description = "Select All folders you want to shred"
-        Me.FolderBrowserDialog1.RootFolder = Me.FolderBrowserDialog1.RootFolder.MyComputer
+        Me.FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.MyComputer
 
         If Me.FolderBrowserDialog1.ShowDialog = DialogResult.OK Then
             ' A protected folder is refused in any letter case, and so is any folder inside one but
@@ -482,7 +482,7 @@ Public Class CtlShredderMain
     ''' <remarks></remarks>
     Private Sub ButShred_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButShred.Click
         Dim ds As IO.DriveInfo
-        Dim isNTFS As Boolean = False
+        Dim hasNonNTFSDrive As Boolean = False
         Dim sw As IO.StringWriter = New IO.StringWriter()
 
         If Me.ChkFileList.CheckedItems.Count > 0 Or Me.chkFolderList.CheckedItems.Count > 0 Then
@@ -491,7 +491,7 @@ Public Class CtlShredderMain
                     ' Set when any fixed drive reports a format other than NTFS. A drive whose
                     ' format cannot be read throws, and the check moves on to the next drive.
                     If ds.DriveFormat <> "NTFS" And ds.DriveType = IO.DriveType.Fixed Then
-                        isNTFS = True
+                        hasNonNTFSDrive = True
                         Exit For
                     End If
                 Catch ex As Exception
@@ -500,7 +500,7 @@ Public Class CtlShredderMain
 
             Next
 
-            If isNTFS Then
+            If hasNonNTFSDrive Then
                 MsgBox("Warining,Shredder requires an NTFS File System, some files may be recoverable.", MsgBoxStyle.Critical, "No NTFS for some drives")
             End If
 
