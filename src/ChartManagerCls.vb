@@ -103,22 +103,22 @@ Public Class ChartManagerCls
     Private Sub c1Chart1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles c1Chart1.MouseDoubleClick
         'offset the slice we selected to be nicely highlighted
         'or the one that was hidden to be highlighted
-        Dim pt As C1Chart = CType(sender, C1Chart)     'cast the sender to the appropriate c1chart control
+        Dim chart As C1Chart = CType(sender, C1Chart)     'cast the sender to the appropriate c1chart control
         If e.Button.Equals(MouseButtons.Left) Then
             Dim seriesIndexTest As Integer = -1
             Dim groupIndexTest As Integer = -1
             Dim pointIndexTest As Integer = -1
 
             ' All series live in group 0, so that group alone is queried.
-            Dim grp As ChartGroup = pt.ChartGroups(0)
+            Dim grp As ChartGroup = chart.ChartGroups(0)
             Dim ds As ChartDataSeries = Nothing
 
-            Dim region As ChartRegionEnum = pt.ChartRegionFromCoord(e.X, e.Y)
+            Dim region As ChartRegionEnum = chart.ChartRegionFromCoord(e.X, e.Y)
 
             ' Legend hits are handled first and return, so they never fall through to the slice
-            ' offset toggle.
+            ' branch.
             If region.Equals(ChartRegionEnum.Legend) Then 'see if series was selected from legend
-                If pt.Legend.SeriesFromCoord(e.X, e.Y, groupIndexTest, seriesIndexTest) Then
+                If chart.Legend.SeriesFromCoord(e.X, e.Y, groupIndexTest, seriesIndexTest) Then
                     ds = grp.ChartData.SeriesList(seriesIndexTest)
 
                     ' A hidden series is reset to offset 0 instead of popping out.
@@ -138,14 +138,6 @@ Public Class ChartManagerCls
                 ' Indexes are checked before SeriesList is indexed, and only group 0 is accepted.
                 If groupIndexTest = 0 AndAlso seriesIndexTest >= 0 AndAlso pointIndexTest >= 0 Then
                     ds = grp.ChartData.SeriesList(seriesIndexTest)
-
-                    Dim offSet As Integer
-                    offSet = ds.Offset
-                    If offSet = 0 Then
-                        offSet = 40
-                    Else
-                        offSet = 0
-                    End If
                     ' The slice offset itself is toggled by MouseUp; this handler only requests
                     ' the scan for the slice's path.
                     RaiseEvent FolderScanRequested(Me, ds.Tag)
@@ -158,20 +150,20 @@ Public Class ChartManagerCls
     Private Sub c1Chart1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles c1Chart1.MouseUp
         'offset the slice we selected to be nicely highlighted
         'or the one that was hidden to be highlighted
-        Dim pt As C1Chart = CType(sender, C1Chart)     'cast the sender to the appropriate c1chart control
+        Dim chart As C1Chart = CType(sender, C1Chart)     'cast the sender to the appropriate c1chart control
         ' Only the left button toggles slice offsets.
         If e.Button.Equals(MouseButtons.Left) Then
             Dim seriesIndexTest As Integer = -1
             Dim groupIndexTest As Integer = -1
             Dim pointIndexTest As Integer = -1
 
-            Dim grp As ChartGroup = pt.ChartGroups(0)
+            Dim grp As ChartGroup = chart.ChartGroups(0)
             Dim ds As ChartDataSeries = Nothing
 
-            Dim region As ChartRegionEnum = pt.ChartRegionFromCoord(e.X, e.Y)
+            Dim region As ChartRegionEnum = chart.ChartRegionFromCoord(e.X, e.Y)
 
             If region.Equals(ChartRegionEnum.Legend) Then 'see if series was selected from legend
-                If pt.Legend.SeriesFromCoord(e.X, e.Y, groupIndexTest, seriesIndexTest) Then
+                If chart.Legend.SeriesFromCoord(e.X, e.Y, groupIndexTest, seriesIndexTest) Then
                     ds = grp.ChartData.SeriesList(seriesIndexTest)
 
                     If ds.Display.Equals(SeriesDisplayEnum.Show) Then
@@ -213,31 +205,31 @@ Public Class ChartManagerCls
 
         ' Only plain hovering with no button held updates the message control and footer.
         If e.Button.Equals(MouseButtons.None) Then
-            Dim pt As C1Chart = CType(sender, C1Chart)     'cast the sender to the appropriate c1chart control
-            Dim region As ChartRegionEnum = pt.ChartRegionFromCoord(e.X, e.Y)
+            Dim chart As C1Chart = CType(sender, C1Chart)     'cast the sender to the appropriate c1chart control
+            Dim region As ChartRegionEnum = chart.ChartRegionFromCoord(e.X, e.Y)
             Dim ds As ChartDataSeries = Nothing
             Dim seriesIndex As Integer = -1
-            Dim groupIndex As Integer = -1
+            Dim distance As Integer = -1
             Dim pointIndex As Integer = -1
 
-            Dim seriesIndexTest As Integer = -1
+            Dim groupIndexTest As Integer = -1
             Dim grp As ChartGroup
 
 
             If region.Equals(ChartRegionEnum.Legend) Then
 
-                If pt.Legend.SeriesFromCoord(e.X, e.Y, seriesIndexTest, seriesIndex) Then
-                    If seriesIndexTest >= 0 AndAlso seriesIndex >= 0 Then
-                        pt.Footer.Text = "Series #" & seriesIndex.ToString
+                If chart.Legend.SeriesFromCoord(e.X, e.Y, groupIndexTest, seriesIndex) Then
+                    If groupIndexTest >= 0 AndAlso seriesIndex >= 0 Then
+                        chart.Footer.Text = "Series #" & seriesIndex.ToString
                     End If
 
                 End If
 
             Else
-                grp = pt.ChartGroups(0)
-                If grp.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, seriesIndex, pointIndex, groupIndex) Then
+                grp = chart.ChartGroups(0)
+                If grp.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, seriesIndex, pointIndex, distance) Then
 
-                    If groupIndex = 0 AndAlso seriesIndex >= 0 AndAlso pointIndex >= 0 Then
+                    If distance = 0 AndAlso seriesIndex >= 0 AndAlso pointIndex >= 0 Then
 
                         ' LblMsg is optional; without it, hovering over a slice shows nothing.
                         If Not IsNothing(lbl) Then
@@ -249,8 +241,8 @@ Public Class ChartManagerCls
 
                         ' "Nowhere" is the footer text set in defaultInitialization, used here as
                         ' the idle value.
-                        If Not pt.Footer.Text.Equals("Nowhere") Then
-                            pt.Footer.Text = "Nowhere"
+                        If Not chart.Footer.Text.Equals("Nowhere") Then
+                            chart.Footer.Text = "Nowhere"
                         End If
                     End If
                 End If
@@ -293,7 +285,7 @@ Public Class ChartManagerCls
             If id >= MaxEntry Then
                 Exit For
             End If
-            Dim ds As ChartDataSeries = CType(sldData.SeriesList.AddNewSeries, ChartDataSeries)
+            Dim ds As ChartDataSeries = sldData.SeriesList.AddNewSeries
             ds.PointData.Length = 1
             ' The pie sizes each slice from the Y value; X is fixed at 1. FolderSize is narrowed
             ' to Single by PointF.
@@ -359,22 +351,21 @@ Public Class ChartManagerCls
 
         'add the default slices to the pie
 
-        Dim idX As Long = 0
-        Dim idY As Long = 0
+        Dim idX As Integer
         ' An empty arY runs no iterations and leaves the pie with no series.
-        For idX = idY To CLng(arY.Count - 1)
+        For idX = 0 To arY.Count - 1
             Dim ds As ChartDataSeries = sldData.SeriesList.AddNewSeries
             ds.PointData.Length = 1
             ' Each arY item must convert to a number, since it is read as Single here and as Long
             ' for the label.
-            ds.PointData(0) = New PointF(1, CSng(arY.Item(CInt(idX))))
+            ds.PointData(0) = New PointF(1, CSng(arY.Item(idX)))
 
-            If Len(arX(CInt(idX))) > legTextSize Then
-                ds.Label = Microsoft.VisualBasic.Left(CStr(arX(CInt(idX))), legTextSize) + "..."
-                ds.TooltipTextLegend = CStr(arX(CInt(idX)))
-                ds.TooltipText = CStr(arX(CInt(idX)))
+            If Len(arX(idX)) > legTextSize Then
+                ds.Label = Microsoft.VisualBasic.Left(CStr(arX(idX)), legTextSize) + "..."
+                ds.TooltipTextLegend = CStr(arX(idX))
+                ds.TooltipText = CStr(arX(idX))
             Else
-                ds.Label = arX(CInt(idX))
+                ds.Label = arX(idX)
             End If
 
             Dim lbl As C1.Win.C1Chart.Label = Me.c1Chart1.ChartLabels.LabelsCollection.AddNewLabel()
@@ -382,8 +373,8 @@ Public Class ChartManagerCls
             Dim atd As AttachMethodData = lbl.AttachMethodData
             atd.GroupIndex = 0
             atd.PointIndex = 0
-            atd.SeriesIndex = CInt(idX)
-            lbl.Text = getInGMK(CLng(arY(CInt(idX))))
+            atd.SeriesIndex = idX
+            lbl.Text = getInGMK(CLng(arY(idX)))
             lbl.Compass = LabelCompassEnum.Radial
             lbl.Connected = True
             lbl.Offset = labelOffSet

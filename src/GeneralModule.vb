@@ -228,7 +228,6 @@ Module GeneralModule
         AddHandler chart1.CursorPositionChanging, AddressOf chart1_CursorPositionChanging
         AddHandler chart1.DoubleClick, AddressOf chart_DoubleClick
         AddHandler chart1.MouseDoubleClick, AddressOf chart_MouseDoubleClick
-        Dim chT As String = charType
         Dim chartArea1 As ChartArea = New ChartArea()
         chart1.ChartAreas.Add(chartArea1)
         chartArea1.Area3DStyle.Enable3D = True
@@ -238,7 +237,7 @@ Module GeneralModule
             Dim se As New Series
             se.Points.Add(xVal(ind))
             se.Name = yVal(ind)
-            se.ChartType = chT
+            se.ChartType = charType
             se.Label = SamHistoryWiper.getInGMK(xVal(ind))
             chart1.Series.Add(se)
         Next
@@ -250,7 +249,6 @@ Module GeneralModule
         AddHandler chart1.CursorPositionChanging, AddressOf chart1_CursorPositionChanging
         AddHandler chart1.DoubleClick, AddressOf chart_DoubleClick
         AddHandler chart1.MouseDoubleClick, AddressOf chart_MouseDoubleClick
-        Dim chT As String = charType
         Dim chartArea1 As ChartArea = New ChartArea()
         chartArea1.AxisX.Margin = False
         chartArea1.AxisY.Margin = False
@@ -268,7 +266,7 @@ Module GeneralModule
             Dim valy As String = yEnm.Current
             se.Points.Add(valX)
             se.Name = valy
-            se.ChartType = chT
+            se.ChartType = charType
 
             se.Label = SamHistoryWiper.getInGMK(valX)
             chart1.Series.Add(se)
@@ -282,7 +280,6 @@ Module GeneralModule
     Private Function getLineChart(ByVal xArVal As ArrayList, ByVal yArVal As ArrayList, Optional ByVal charType As String = "line", Optional ByVal seriesName As String = "Wastes") As Chart
         Dim chart1 As Chart
         chart1 = New Chart()
-        Dim chT As String = charType
         Dim chartArea1 As ChartArea = New ChartArea()
         chart1.ChartAreas.Add(chartArea1)
 
@@ -301,7 +298,7 @@ Module GeneralModule
         End While
 
         se.Name = seriesName
-        se.ChartType = chT
+        se.ChartType = charType
         se.ShowLabelAsValue = False
         chart1.Series.Add(se)
         chartArea1.Area3DStyle.Enable3D = False
@@ -368,7 +365,5 @@ Module GeneralModule
     Private Sub chart_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub  ' chart_DoubleClick
     Private Sub chart_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs)
-        Dim cht As Chart = DirectCast(sender, Chart)
-        Dim pnt As Point = e.Location
     End Sub
 End Module

@@ -10,21 +10,21 @@ Public Class IfChartControl
 
 
     ''' <summary>
-    ''' Starts at point i of series 0 and steps down 10 pixels until a non-zero y index is found. It
-    ''' then moves up by that index and down 5. For example, a start at y=50 with hits only at y=70
-    ''' (index 7) gives 70-7+5=68.
+    ''' Starts at point i of series 0 and steps down 10 pixels until a non-zero distance is found. It
+    ''' then moves up by that distance and down 5. For example, a start at y=50 with hits only at y=70
+    ''' (distance 7) gives 70-7+5=68.
     ''' </summary>
     Private Function GetDiskLabelPosition(ByVal i As Integer) As Point
         Dim pt As Point = C1Chart1.ChartGroups(0).DataIndexToRect(0, i).Location
         While True
-            Dim Group As Integer = 0
-            Dim xVal As Integer = 0
-            Dim yVal As Integer = 0
-            C1Chart1.ChartGroups(0).CoordToDataIndex(pt.X, pt.Y, CoordinateFocusEnum.XCoord, Group, xVal, yVal)
-            If (yVal = 0) Then
+            Dim seriesIndex As Integer = 0
+            Dim pointIndex As Integer = 0
+            Dim distance As Integer = 0
+            C1Chart1.ChartGroups(0).CoordToDataIndex(pt.X, pt.Y, CoordinateFocusEnum.XCoord, seriesIndex, pointIndex, distance)
+            If (distance = 0) Then
                 pt.Offset(0, 10)
             Else
-                pt.Offset(0, -yVal)
+                pt.Offset(0, -distance)
                 Exit While
             End If
         End While

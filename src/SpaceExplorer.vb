@@ -238,14 +238,14 @@ Public Class SpaceExplorer
     Private Sub FolderTree_BeforeExpand(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles FolderTree.BeforeExpand
         If e.Action = TreeViewAction.Expand And e.Action <> TreeViewAction.Unknown Then
             If e.Node.GetNodeCount(True) > 0 Then
-                Dim IsNotExpanded As Boolean = False
+                Dim alreadyLoaded As Boolean = False
                 For Each tmpNode As TreeNode In e.Node.Nodes
                     If tmpNode.GetNodeCount(True) > 1 Then
-                        IsNotExpanded = True
+                        alreadyLoaded = True
                         Exit For
                     End If
                 Next
-                If Not IsNotExpanded Then
+                If Not alreadyLoaded Then
                     Try
                         Me.Cursor = Cursors.WaitCursor
                         getSubfolders(e.Node)
