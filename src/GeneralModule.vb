@@ -16,9 +16,6 @@ Module GeneralModule
         If fileName.StartsWith("""") Then
             fileName = fileName.Trim(""""c)
         End If
-        Dim fLen As Integer = Len(fileName)
-
-        Dim lastIndex As Integer = fileName.LastIndexOf("\")
         Dim frontslash As Integer = fileName.IndexOf(" /")
 
         ' Any exception here is swallowed and fileName keeps its last assigned value.
@@ -46,12 +43,10 @@ Module GeneralModule
         ' After the first trim a quoted path with a switch, such as C:\a.exe" /x, still ends in a
         ' quote once cut; this trim removes it.
         fileName = fileName.Trim(""""c)
-        Dim fullfilepath As String = ""
         ' Mid is 1-based, so this tests the second and third characters. Only drive-rooted paths
         ' come back as they are; anything else is looked up by name.
         If Mid(fileName, 2, 2) <> ":\" Then
-            fullfilepath = getFullfilePath(fileName)
-            Return fullfilepath
+            Return getFullfilePath(fileName)
         Else
             Return fileName
         End If

@@ -263,7 +263,6 @@ Partial Public Class WinStartupManager
                     LblMsg.Text = "Start Menu startup items can not be disabled, please select Remove"
                 End If
             Case statusType.enabled
-                Dim filePath As String = litem.SubItems(2).Text
                 litem.SubItems(3).Text = "Can not enable"
             Case statusType.remove
                 If File.Exists(litem.SubItems(2).Text) Then
@@ -470,12 +469,6 @@ Partial Public Class WinStartupManager
                     If Not runningProcess.CloseMainWindow Then
                         ' Instruct the process to exit.
                         runningProcess.Kill()
-                        Try
-
-                        Catch ex As Exception
-
-                        End Try
-
                     End If
                 Else
                     LblMsg.Text = "Process is not currently running..."
