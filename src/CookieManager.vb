@@ -187,7 +187,6 @@ Public Class CookieManager
     Private Sub chkSaveCookies_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles chkSaveCookies.DragDrop
         SamHistoryWiper.logDebug.WriteLine("DragDrop started... for chkSavecookies...")
         If TypeOf sender Is CheckedListBox Then
-            Dim cb As CheckedListBox = CType(sender, CheckedListBox)
             ' The Contains check keeps a repeated drop from adding a duplicate entry.
             If Not chkSaveCookies.Items.Contains(e.Data.GetData("Text")) Then
                 chkSaveCookies.Items.Add(e.Data.GetData("Text"))
@@ -216,8 +215,7 @@ Public Class CookieManager
         If Not enableDrop Then Return
         Dim p As Point = New Point(e.X, e.Y)
         Dim _index As Integer
-        Dim cb As CheckedListBox = CType(sender, CheckedListBox)
-        cb = CType(sender, CheckedListBox) 'no need to put selected state, highlighted
+        Dim cb As CheckedListBox = CType(sender, CheckedListBox) 'no need to put selected state, highlighted
         _index = cb.IndexFromPoint(p)
         If _index >= 0 Then
             ' The item itself is the drag payload, and the drop handlers read it back as "Text".
@@ -227,7 +225,6 @@ Public Class CookieManager
 
     Private Sub chkCookiesList_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles chkCookiesList.DragDrop
         If TypeOf sender Is CheckedListBox Then
-            Dim cb As CheckedListBox = CType(sender, CheckedListBox)
             If Not chkCookiesList.Items.Contains(e.Data.GetData("Text")) Then
                 chkCookiesList.Items.Add(e.Data.GetData("Text"))
                 chkSaveCookies.Items.Remove(e.Data.GetData("Text"))
@@ -253,8 +250,7 @@ Public Class CookieManager
         If Not enableDrop Then Return
         Dim p As Point = New Point(e.X, e.Y)
         Dim _index As Integer
-        Dim cb As CheckedListBox = CType(sender, CheckedListBox)
-        cb = CType(sender, CheckedListBox) 'no need to put selected state, highlighted
+        Dim cb As CheckedListBox = CType(sender, CheckedListBox) 'no need to put selected state, highlighted
         _index = cb.IndexFromPoint(p)
         If _index >= 0 Then
             cb.DoDragDrop(cb.Items(_index), DragDropEffects.All)
