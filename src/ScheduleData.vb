@@ -86,7 +86,7 @@ Public Class TimeSpanUtility
         intervalType = TimeType
     End Sub
     Public Sub New(ByVal Interval As Double, ByVal TimeType As String)
-        If 2147483647 > Interval Then
+        If Integer.MaxValue > Interval Then
             ' Values of Int32.MaxValue or more keep the default of 5. Others round half to even,
             ' e.g. 2.5 gives 2.
             t = Interval

@@ -65,7 +65,6 @@ Public Class ctlProfileEditor
 
             ' CurrentProfile is rebuilt from the name alone, so any setting not assigned below
             ' takes the ProfileStruct defaults. isScheduled is always True after Apply.
-            CurrentProfile = Nothing
             CurrentProfile = New ProfileStruct(nProfileName)
             CurrentProfile.Interval = New TimeSpanUtility(ti, CombTType.Text).getTimeSpan
             CurrentProfile.isScheduled = True
@@ -441,7 +440,6 @@ proceed:
         ini1.Section = sect
         ini2.Section = sect2
         Dim ar As ArrayList = ini1.getAllKeys(sect)
-        ini2.Section = sect2
         If Not IsNothing(ar) Then
             For Each s As String In ar
                 ini2.Write(s, ini1.ReadString(sect, s))
