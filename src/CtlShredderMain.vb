@@ -129,7 +129,6 @@ Public Class CtlShredderMain
     ''' </summary>
     ''' <remarks></remarks>
     Protected Sub addFolders()
-        Dim sfile As String = Nothing
         Me.FolderBrowserDialog1.Description = "Select All folders you want to shred"
         Me.FolderBrowserDialog1.RootFolder = Environment.SpecialFolder.MyComputer
 

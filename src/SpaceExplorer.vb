@@ -360,7 +360,6 @@ Public Class SpaceExplorer
             setControlEnable(FolderTree, True)
             Exit Sub
         End If
-        Dim n As Integer = Me.TopN
         SamHistoryWiper.setControlText(LabelMsg, "folder scan completed.")
         SamHistoryWiper.setControlText(LblFolderTitle, "Folder Path")
         SamHistoryWiper.setControlText(LblFolder, "")

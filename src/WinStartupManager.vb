@@ -291,7 +291,6 @@ Partial Public Class WinStartupManager
             .Section = "windows"
             Dim load As String = .ReadString("windows", "load", "")
             Dim run As String = .ReadString("windows", "run", "")
-            Dim mailxver As String = .ReadString("Mail", "MAPIXVER", "")
 
             If load <> "" Then
                 ' A value of five characters or fewer is not listed. Longer values are split

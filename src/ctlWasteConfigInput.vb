@@ -216,7 +216,6 @@ Partial Public Class ctlWasteConfigInput
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub chkForDangerousUserSelection()
-        Dim hasProblem As Boolean = False
         ' Runs only when subfolders are included and the filter text is exactly "*.*". That filter
         ' is not among the defaults, so it can only come from a caller-supplied list.
         If chkIncludeSubFolders.Checked = True And CmbFilters.Text = "*.*" Then

@@ -16,9 +16,6 @@ Public Class ctlWasteFolder
 
     Private WithEvents popupHelper As ObvaZo.vbAccelerator.Components.Controls.PopupWindowHelper = Nothing
     Protected Sub initializeFilterCombo()
-        Dim filter As String = ""
-        Dim i As Int16 = 0
-        Dim ky As String = ""
         cmbFilterList.Items.Clear()
         ' On first run there is no settings file, so the default filters are seeded and written,
         ' which also creates the file before Load reads it.
