@@ -108,6 +108,7 @@ Public Class ChartManagerCls
             Dim seriesIndexTest As Integer = -1
             Dim groupIndexTest As Integer = -1
             Dim pointIndexTest As Integer = -1
+            Dim distance As Integer = -1
 
             ' All series live in group 0, so that group alone is queried.
             Dim grp As ChartGroup = chart.ChartGroups(0)
@@ -134,9 +135,9 @@ Public Class ChartManagerCls
 
                     Return
                 End If
-            ElseIf grp.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, seriesIndexTest, pointIndexTest, groupIndexTest) Then
-                ' Indexes are checked before SeriesList is indexed, and only group 0 is accepted.
-                If groupIndexTest = 0 AndAlso seriesIndexTest >= 0 AndAlso pointIndexTest >= 0 Then
+            ElseIf grp.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, seriesIndexTest, pointIndexTest, distance) Then
+                ' Indexes are checked before SeriesList is indexed, and only a direct hit is accepted.
+                If distance = 0 AndAlso seriesIndexTest >= 0 AndAlso pointIndexTest >= 0 Then
                     ds = grp.ChartData.SeriesList(seriesIndexTest)
                     ' The slice offset itself is toggled by MouseUp; this handler only requests
                     ' the scan for the slice's path.
@@ -156,6 +157,7 @@ Public Class ChartManagerCls
             Dim seriesIndexTest As Integer = -1
             Dim groupIndexTest As Integer = -1
             Dim pointIndexTest As Integer = -1
+            Dim distance As Integer = -1
 
             Dim grp As ChartGroup = chart.ChartGroups(0)
             Dim ds As ChartDataSeries = Nothing
@@ -176,8 +178,8 @@ Public Class ChartManagerCls
 
                     Return
                 End If
-            ElseIf grp.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, seriesIndexTest, pointIndexTest, groupIndexTest) Then
-                If groupIndexTest = 0 AndAlso seriesIndexTest >= 0 AndAlso pointIndexTest >= 0 Then
+            ElseIf grp.CoordToDataIndex(e.X, e.Y, CoordinateFocusEnum.XandYCoord, seriesIndexTest, pointIndexTest, distance) Then
+                If distance = 0 AndAlso seriesIndexTest >= 0 AndAlso pointIndexTest >= 0 Then
                     ds = grp.ChartData.SeriesList(seriesIndexTest)
 
                     Dim offSet As Integer
