@@ -162,11 +162,11 @@ Partial Public Class ctlWasteConfigInput
         chkForDangerousUserSelection()
     End Sub
 
-    Protected Sub ShowWarning(ByVal id As String)
+    Protected Sub ShowWarning(ByVal message As String)
         ' A non-empty argument is shown as the message text itself. An empty one shows the generic
         ' wildcard and subfolder warning.
-        If id <> "" Then
-            MsgBox(id, MsgBoxStyle.Critical, "Invalid or Dangerous Operation")
+        If message <> "" Then
+            MsgBox(message, MsgBoxStyle.Critical, "Invalid or Dangerous Operation")
         Else
             Dim s As New IO.StringWriter
             s.WriteLine("WARNING: The Action you just took is dangerous")
